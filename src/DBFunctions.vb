@@ -1,0 +1,228 @@
+Imports System.IO
+Imports System.Runtime.CompilerServices
+Imports System.Xml
+
+''' <summary>
+''' Column names are the string literals; the variable names do not match them. Columns appear in
+''' the order they are added.
+''' </summary>
+Module DBFunctions
+    Public AirplanesDataTable As New DataTable("Airplanes")
+
+    ''' <summary>
+    ''' Adds columns to the shared module table. A second call throws DuplicateNameException,
+    ''' because those column names already exist.
+    ''' </summary>
+    Function CreateAirplaneDatatable()
+
+
+        Dim subfleet_airlineColumn As New DataColumn("id")
+        Dim AirportColumn As New DataColumn("subfleet_id")
+        Dim NameColumn As New DataColumn("icao")
+        Dim RegistratonColumn As New DataColumn("airport_id")
+        Dim TailNumberColumn As New DataColumn("name")
+
+        Dim activeColumn As New DataColumn("registration")
+        Dim notesColumn As New DataColumn("tail_number")
+        Dim lastRecordColumn As New DataColumn("active")
+
+        AirplanesDataTable.Columns.Add(subfleet_airlineColumn)
+        AirplanesDataTable.Columns.Add(AirportColumn)
+        AirplanesDataTable.Columns.Add(NameColumn)
+        AirplanesDataTable.Columns.Add(RegistratonColumn)
+        AirplanesDataTable.Columns.Add(TailNumberColumn)
+        AirplanesDataTable.Columns.Add(activeColumn)
+        AirplanesDataTable.Columns.Add(notesColumn)
+        AirplanesDataTable.Columns.Add(lastRecordColumn)
+
+        Return AirplanesDataTable
+
+    End Function
+
+    ''' <summary>
+    ''' Returns a DataTable on success but the exception text as a String on any failure, so callers
+    ''' must check the type.
+    ''' </summary>
+    Function GetAllBids()
+        Try
+
+            Dim BidsFlightsDataTable As New DataTable("bids")
+
+            Dim FlightNumberColumn As New DataColumn("FlightID")
+            Dim AircraftColumn As New DataColumn("Flight Number")
+            Dim DepartureColumn As New DataColumn("Aircraft")
+            Dim ArrivalColumn As New DataColumn("Departure")
+            Dim FlightTimeColumn As New DataColumn("Arrival")
+            Dim FlightTypeColumn As New DataColumn("Flight Time")
+
+            Dim Results As String = "" & Chr(0)
+
+            BidsFlightsDataTable.Columns.Add(FlightNumberColumn)
+            BidsFlightsDataTable.Columns.Add(AircraftColumn)
+            BidsFlightsDataTable.Columns.Add(DepartureColumn)
+            BidsFlightsDataTable.Columns.Add(ArrivalColumn)
+            BidsFlightsDataTable.Columns.Add(FlightTimeColumn)
+            BidsFlightsDataTable.Columns.Add(FlightTypeColumn)
+
+            For Each Bid In PublicVariables.PilotBids
+                ' One web request per bid, so load time grows with the number of bids.
+                Dim Fligth = GetFlightInfo(Bid.FlightId)
+
+                Dim row As DataRow = BidsFlightsDataTable.NewRow
+                row("FlightID") = Bid.FlightId
+                row("Flight Number") = Fligth.data.airline.icao & Fligth.data.FlightNumber
+
+                For Each Subfleet In Fligth.data.Subfleets
+                    ' Each type is prepended, so the last subfleet comes first. For types A and B
+                    ' the cell starts "B - A - ". Results is reset to the same seed after each
+                    ' bid.
+                    Results = Subfleet.Type & " - " & Results
+                Next
+
+                row("Aircraft") = Results
+                row("Departure") = Fligth.data.DptAirportId
+                row("Arrival") = Fligth.data.ArrAirportId
+                row("Flight Time") = Fligth.data.FlightTime
+                BidsFlightsDataTable.Rows.Add(row)
+
+                Results = "" & Chr(0)
+
+            Next
+
+            Return BidsFlightsDataTable
+        Catch ex As Exception
+            Return ex.ToString
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Returns a DataTable of airlines, or False if the file is missing or any Airline lacks one of
+    ''' the three child elements.
+    ''' </summary>
+    Function ViewVas()
+        Try
+
+            ' Removes rows only. The airplane columns stay.
+            AirplanesDataTable.Clear()
+
+
+            Dim doc As New XmlDocument
+            Dim docroot As XmlElement = Nothing
+            Dim docRows As XmlNodeList = Nothing
+            Dim row As XmlNode = Nothing
+            Dim docAction As String = ""
+            ' path is concatenated directly, so it must already end with a directory separator.
+            doc.Load(UiFunctions.path & "AirlineData\AirlineData.xml")
+            docroot = doc.DocumentElement
+            ' "//" matches Airline elements under an Airlines element at any depth.
+            docRows = docroot.SelectNodes("//Airlines/Airline")
+            Dim result = ""
+
+            Dim data As New DataTable("Airlines")
+            Dim VaNameColumn As New DataColumn("VaName")
+            Dim VaWebsiteColumn As New DataColumn("VaWebsite")
+            Dim VaapiColumn As New DataColumn("VaApi")
+
+            data.Columns.Add(VaNameColumn)
+            data.Columns.Add(VaWebsiteColumn)
+            data.Columns.Add(VaapiColumn)
+
+            Dim d As DataRow
+            For Each row In docRows
+                d = data.NewRow
+                d("VaName") = row("VaName").InnerText
+                d("VaWebsite") = row("VaWebsite").InnerText
+                d("VaApi") = row("VaApi").InnerText
+                data.Rows.Add(d)
+            Next
+            Return data
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    Sub GetAllFlights()
+
+        ' The parsed search result is kept in PublicVariables.Flights. The departure filter is
+        ' fixed in the query string.
+        PublicVariables.Flights = JsonHelper.ToClass(Of JsonResults) _
+            (GetPageAsStringByFunction(PublicVariables.VaAddress, PublicVariables.VaAppi, "flights/search?depicao=KAUS", ""))
+
+
+        'Create the datable
+
+        Dim Flight As New DataTable("scedules")
+
+        Dim FlightNumberColumn As New DataColumn("Flight No")
+        Dim FlightIdColumn As New DataColumn("FlightID")
+        Dim DepartureColumn As New DataColumn("Departure")
+        Dim ArrivalColumn As New DataColumn("Arrival")
+        Dim FlightTimeColumn As New DataColumn("Flight Time")
+        Dim AircraftColumn As New DataColumn("Aircraft")
+        Dim AircraftRegColumn As New DataColumn("AircraftReg")
+        Dim DepartureIcao As New DataColumn("DepartureIcao")
+        Dim ArricalIcao As New DataColumn("ArricalIcao")
+        Dim DepartureTime As New DataColumn("Departure Time")
+        Dim ArrivalTime As New DataColumn("Arrival Time")
+
+        Flight.Columns.Add(FlightIdColumn)
+        Flight.Columns.Add(FlightNumberColumn)
+        Flight.Columns.Add(DepartureColumn)
+        Flight.Columns.Add(ArrivalColumn)
+        Flight.Columns.Add(FlightTimeColumn)
+        Flight.Columns.Add(DepartureIcao)
+        Flight.Columns.Add(ArricalIcao)
+        Flight.Columns.Add(DepartureTime)
+        Flight.Columns.Add(ArrivalTime)
+
+        For Each sce In PublicVariables.Flights.Data
+
+            Dim row As DataRow = Flight.NewRow
+            row("FlightID") = sce.id
+            row("Flight No") = sce.FlightNumber
+            row("DepartureIcao") = sce.DptAirportId
+            row("ArricalIcao") = sce.ArrAirportId
+            row("Departure Time") = sce.DptTime
+            row("Arrival Time") = sce.ArrTime
+            Flight.Rows.Add(row)
+
+
+        Next
+
+
+    End Sub
+
+    Function GetFlightInfo(FlightID As String)
+        Dim PageAsString As String = GetPageAsStringByFunction(PublicVariables.VaAddress, PublicVariables.VaAppi, "flights/" & FlightID, "")
+        ' Shows the raw response before parsing, so the text stays visible even if parsing fails.
+        ' This touches a form control and must run on the UI thread.
+        FrmMain.RichTextBox1.Text = PageAsString
+        Dim Flight As JsonResults = JsonHelper.ToClass(Of JsonResults) _
+            (PageAsString)
+
+        Return (Flight)
+
+    End Function
+
+    ''' <summary>
+    ''' Any failure, including a non-success HTTP status that GetResponse throws as WebException,
+    ''' returns a plain message string. Callers cannot tell it from a METAR by type.
+    ''' </summary>
+    Public Function downloadmetar(ByRef icao As String)
+        Dim reqout As System.Net.HttpWebRequest
+        Dim resp As System.Net.HttpWebResponse
+        Dim sr As StreamReader
+        Dim result As String
+        Try
+            reqout = DirectCast(System.Net.WebRequest.Create("http://metar.vatsim.net/metar.php?id=" & icao), System.Net.HttpWebRequest)
+            resp = DirectCast(reqout.GetResponse(), System.Net.HttpWebResponse)
+            sr = New StreamReader(resp.GetResponseStream())
+            result = sr.ReadToEnd
+            Return result
+        Catch ex As Exception
+            Return "No metar available for " & icao
+        End Try
+    End Function
+
+
+End Module

@@ -1,0 +1,313 @@
+Imports System.IO
+Imports Newtonsoft.Json
+Imports FSUIPC
+
+Partial Public Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Private Sub FlapsBar_ValueChanged(sender As Object, e As EventArgs) Handles FlapsBar.ValueChanged
+
+        Dim flapsposition As Integer = FlapsBar.Value
+        ' Only positions 0 to 30 are logged; any other value changes the bar silently. Cases 0 and
+        ' 1 To 30 build the same text, since "Flaps " & 0 also gives "Flaps 0".
+        Select Case flapsposition
+            Case 0
+                ' Each entry goes to three places: the log file (one line per entry), the
+                ' FlightLog string ("*" ends each entry) and a tracking event (no time stamp).
+                Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Flaps 0 Selected at " & FsuipcData.getaltitude() & "ft and " & FsuipcData.getAirspeed() & "kts" + vbNewLine
+
+                ' The append flag adds to the file and creates it if missing. The file name comes
+                ' from the departure and arrival ICAO codes, so changing either one sends later
+                ' entries to another file.
+                My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+                UiFunctions.readLog()
+                ' Putting the caret at the end and scrolling keeps the newest entry in view.
+                TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+                TxtMainFlightLog.ScrollToCaret()
+                TxtMainFlightLog.Refresh()
+
+                ' Altitude and airspeed are read again for each place, so the file, the report and
+                ' the event can show slightly different numbers for one change.
+                PublicVariables.FlightLog += DateTime.Now.ToString("HH:mm") & " Flaps 0 Selected at " & FsuipcData.getaltitude() & "ft and " & FsuipcData.getAirspeed() & "kts" + "*"
+                ' FlightLog only grows, and the whole accumulated string is passed each time, not
+                ' just the new entry.
+                UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+                Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Flaps 0 Selected at " & FsuipcData.getaltitude() & "ft and " & FsuipcData.getAirspeed() & "kts")
+            Case 1 To 30
+                Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Flaps " & flapsposition & " Selected at " & FsuipcData.getaltitude() & "ft and " & FsuipcData.getAirspeed() & "kts" + vbNewLine
+
+                My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+                UiFunctions.readLog()
+                TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+                TxtMainFlightLog.ScrollToCaret()
+                TxtMainFlightLog.Refresh()
+
+                PublicVariables.FlightLog += DateTime.Now.ToString("HH:mm") & " Flaps " & flapsposition & " Selected at " & FsuipcData.getaltitude() & "ft and " & FsuipcData.getAirspeed() & "kts" + "*"
+                UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+                Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Flaps " & flapsposition & " Selected at " & FsuipcData.getaltitude() & "ft and " & FsuipcData.getAirspeed() & "kts")
+        End Select
+
+
+    End Sub
+
+    Private Sub ChkSpoilers_CheckedChanged(sender As Object, e As EventArgs) Handles ChkSpoilers.CheckedChanged
+
+        ' An Indeterminate check state matches neither branch and logs nothing. Unlike strobes,
+        ' navigation and beacon, spoiler changes are logged whether or not the simulator is
+        ' connected.
+        If ChkSpoilers.CheckState = CheckState.Checked Then
+            Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Spoilers Armed" + vbNewLine
+
+            My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+            UiFunctions.readLog()
+            TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+            TxtMainFlightLog.ScrollToCaret()
+            TxtMainFlightLog.Refresh()
+
+            ' An entry looks like "14:05 Spoilers Armed*".
+            Dim TxtLog As String = DateTime.Now.ToString("HH:mm") & " Spoilers Armed" + "*"
+            PublicVariables.FlightLog += TxtLog
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+            Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Spoilers Armed")
+        ElseIf ChkSpoilers.CheckState = CheckState.Unchecked Then
+            Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Spoilers Disarmed" + vbNewLine
+
+            My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+            UiFunctions.readLog()
+            TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+            TxtMainFlightLog.ScrollToCaret()
+            TxtMainFlightLog.Refresh()
+
+            Dim TxtLog As String = DateTime.Now.ToString("HH:mm") & " Spoilers Disarmed" + "*"
+            PublicVariables.FlightLog += TxtLog
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+            Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Spoilers Disarmed")
+        End If
+
+    End Sub
+
+    Private Sub chktaxilights_CheckStateChanged(sender As Object, e As EventArgs) Handles chktaxilights.CheckStateChanged
+        ' Taxi lights are logged without checking the simulator connection.
+        If chktaxilights.CheckState = CheckState.Checked Then
+            Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Taxi Lights ON at " & FsuipcData.getaltitude() & " Feet" + vbNewLine
+
+            My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+            UiFunctions.readLog()
+            TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+            TxtMainFlightLog.ScrollToCaret()
+            TxtMainFlightLog.Refresh()
+
+            Dim TxtLog As String = DateTime.Now.ToString("HH:mm") & " Taxi Lights ON at " & FsuipcData.getaltitude() & " Feet" + "*"
+            PublicVariables.FlightLog += TxtLog
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+            Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Taxi Lights ON at " & FsuipcData.getaltitude() & " Feet")
+        ElseIf chktaxilights.CheckState = CheckState.Unchecked Then
+            Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Taxi Lights OFF at " & FsuipcData.getaltitude() & " Feet" + vbNewLine
+
+            My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+            UiFunctions.readLog()
+            TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+            TxtMainFlightLog.ScrollToCaret()
+            TxtMainFlightLog.Refresh()
+
+            Dim TxtLog As String = DateTime.Now.ToString("HH:mm") & " Taxi Lights OFF at " & FsuipcData.getaltitude() & " Feet" + "*"
+            PublicVariables.FlightLog += TxtLog
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+            Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Taxi Lights OFF at " & FsuipcData.getaltitude() & " Feet")
+        End If
+    End Sub
+
+    Private Sub chkstrobes_CheckStateChanged(sender As Object, e As EventArgs) Handles chkstrobes.CheckStateChanged
+        ' Strobe changes are recorded only while the simulator connection flag is set; a change
+        ' made while disconnected is not logged later.
+        If FsuipcData.fsconectionstatus Then
+            If chkstrobes.CheckState = CheckState.Checked Then
+                Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Strobe Lights ON at " & FsuipcData.getaltitude() & " Feet" + vbNewLine
+
+                My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+                UiFunctions.readLog()
+                TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+                TxtMainFlightLog.ScrollToCaret()
+                TxtMainFlightLog.Refresh()
+
+                Dim TxtLog As String = DateTime.Now.ToString("HH:mm") & " Strobe Lights ON at " & FsuipcData.getaltitude() & " Feet" + "*"
+                PublicVariables.FlightLog += TxtLog
+                UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+                Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Strobe Lights ON at " & FsuipcData.getaltitude() & " Feet")
+            ElseIf chkstrobes.CheckState = CheckState.Unchecked Then
+                Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Strobe Lights OFF at " & FsuipcData.getaltitude() & " Feet" + vbNewLine
+
+                My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+                UiFunctions.readLog()
+                TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+                TxtMainFlightLog.ScrollToCaret()
+                TxtMainFlightLog.Refresh()
+
+                Dim TxtLog As String = DateTime.Now.ToString("HH:mm") & " Strobe Lights OFF at " & FsuipcData.getaltitude() & " Feet" + "*"
+                PublicVariables.FlightLog += TxtLog
+                UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+                Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Strobe Lights OFF at " & FsuipcData.getaltitude() & " Feet")
+            End If
+        End If
+    End Sub
+
+    Private Sub chknavigation_CheckStateChanged(sender As Object, e As EventArgs) Handles chknavigation.CheckStateChanged
+        ' Recorded only while connected, like strobes.
+        If FsuipcData.fsconectionstatus Then
+            If chknavigation.CheckState = CheckState.Checked Then
+                Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Navigation Lights ON at " & FsuipcData.getaltitude() & " Feet" + vbNewLine
+
+                My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+                UiFunctions.readLog()
+                TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+                TxtMainFlightLog.ScrollToCaret()
+                TxtMainFlightLog.Refresh()
+
+                Dim TxtLog As String = DateTime.Now.ToString("HH:mm") & " Navigation Lights ON at " & FsuipcData.getaltitude() & " Feet" + "*"
+                PublicVariables.FlightLog += TxtLog
+                UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+                Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Navigation Lights ON at " & FsuipcData.getaltitude() & " Feet")
+            ElseIf chknavigation.CheckState = CheckState.Unchecked Then
+                Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Navigation Lights OFF at " & FsuipcData.getaltitude() & " Feet" + vbNewLine
+
+                My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+                UiFunctions.readLog()
+                TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+                TxtMainFlightLog.ScrollToCaret()
+                TxtMainFlightLog.Refresh()
+
+                Dim TxtLog As String = DateTime.Now.ToString("HH:mm") & " Navigation Lights OFF at " & FsuipcData.getaltitude() & " Feet" + "*"
+                PublicVariables.FlightLog += TxtLog
+                UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+                Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Navigation Lights OFF at " & FsuipcData.getaltitude() & " Feet")
+            End If
+        End If
+    End Sub
+
+    Private Sub ChkBeacon_CheckStateChanged(sender As Object, e As EventArgs) Handles ChkBeacon.CheckStateChanged
+        ' Recorded only while connected, like strobes.
+        If FsuipcData.fsconectionstatus Then
+            If ChkBeacon.CheckState = CheckState.Checked Then
+                Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Beacon Lights ON at " & FsuipcData.getaltitude() & " Feet" + vbNewLine
+
+                My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+                UiFunctions.readLog()
+                TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+                TxtMainFlightLog.ScrollToCaret()
+                TxtMainFlightLog.Refresh()
+
+                Dim TxtLog As String = DateTime.Now.ToString("HH:mm") & " Beacon Lights ON at " & FsuipcData.getaltitude() & " Feet" + "*"
+                PublicVariables.FlightLog += TxtLog
+                UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+                Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Beacon Lights ON at " & FsuipcData.getaltitude() & " Feet")
+            ElseIf ChkBeacon.CheckState = CheckState.Unchecked Then
+                Dim TxtWriteLog As String = DateTime.Now.ToString("HH:mm") & " Beacon Lights OFF at " & FsuipcData.getaltitude() & " Feet" + vbNewLine
+
+                My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), TxtWriteLog, True)
+                UiFunctions.readLog()
+                TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+                TxtMainFlightLog.ScrollToCaret()
+                TxtMainFlightLog.Refresh()
+
+                Dim TxtLog As String = DateTime.Now.ToString("HH:mm") & " Beacon Lights OFF at " & FsuipcData.getaltitude() & " Feet" + "*"
+                PublicVariables.FlightLog += TxtLog
+                UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+                Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Beacon Lights OFF at " & FsuipcData.getaltitude() & " Feet")
+            End If
+        End If
+    End Sub
+
+    Private Sub combflighttype_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles combflighttype.SelectionChangeCommitted
+        ' SelectionChangeCommitted fires only when the user picks an item, so setting the
+        ' selection in code does not update flight_type.
+        PublicVariables.flight_type = CStr(combflighttype.SelectedValue)
+    End Sub
+
+    Private Sub TmrAcars_Tick(sender As Object, e As EventArgs) Handles TmrAcars.Tick
+        ' Each timer tick sends one position update; the timer interval sets how often.
+        Acars.AcarsPositionUpdateSub()
+    End Sub
+
+    Private Sub BtnStopFlightRecording_Click(sender As Object, e As EventArgs) Handles BtnStopFlightRecording.Click
+        ' Both timers stop before the report is filed, so no data read or position update runs
+        ' during or after filing.
+        TmrGetDataFromFs.Stop()
+        TmrAcars.Stop()
+        Acars.FileReport()
+        ' Clear Information becomes available only once recording has stopped and the report has
+        ' been filed.
+        BtnStopFlightRecording.Visible = False
+        BtnClearInformation.Visible = True
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+        AboutBox.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Returns the form to its state before a flight: fields emptied, aircraft choices unlocked,
+    ''' Start Flight shown again.
+    ''' </summary>
+    Private Sub BtnClearInformation_Click(sender As Object, e As EventArgs) Handles BtnClearInformation.Click
+        TxtFlightBriefingAirline.ResetText()
+        TxtFlightBriefingFlightNumber.ResetText()
+        TxtFlightBriefingDeparture.ResetText()
+        TxtFlightBriefingAlternate.ResetText()
+        TxtFlightBriefingArrival.ResetText()
+        TxtFlightBriefingDepTime.ResetText()
+        TxtFlightBriefingArrTime.ResetText()
+        TxtFlightBriefingSchedFlightTime.ResetText()
+        TxtFlightBriefingSchedAltitide.ResetText()
+        CombSubFleet.ResetText()
+        CombAircraft.ResetText()
+        CombSubFleet.Enabled = True
+        CombAircraft.Enabled = True
+        TxtFlightBriefingtRoute.ResetText()
+        RichDepMetar.ResetText()
+        RichArrMetar.ResetText()
+        TxtMainFlightNo.ResetText()
+        TxtMainDepartureIcao.ResetText()
+        TxtMainSchDepTime.ResetText()
+        TxtMainActDepTime.ResetText()
+        TxtMainArrivalIcao.ResetText()
+        TxtMainSchArrivalTime.ResetText()
+        TxtMainActArrivalTime.ResetText()
+        TxtMainFligtTime.ResetText()
+        TxtMainSchFlightTime.ResetText()
+        TxtMainFuelStart.ResetText()
+        TxtMainFuelUsed.ResetText()
+        TxtMainFlightLog.ResetText()
+        CombSubFleet.Enabled = True
+        CombAircraft.Enabled = True
+        ' The crash label stays hidden until a later flight shows it again.
+        lblcrash.Visible = False
+        BtnStartFlight.Visible = True
+        BtnStopFlightRecording.Visible = False
+        BtnClearInformation.Visible = False
+        ' Every .txt file directly in this folder is deleted, not only the current flight's log;
+        ' subfolders are not searched.
+        For Each foundFile As String In My.Computer.FileSystem.GetFiles(
+            UiFunctions.path, FileIO.SearchOption.SearchTopLevelOnly, "*.txt")
+
+            ' A file that is locked or already gone makes DeleteFile throw, and the remaining
+            ' files stay.
+            My.Computer.FileSystem.DeleteFile(foundFile)
+
+        Next
+
+
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' The Finally block makes the base class dispose even if disposing the components throws.
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+End Class
