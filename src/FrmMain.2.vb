@@ -31,8 +31,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.Refresh()
             ' The whole accumulated FlightLog is passed to FillXmlReport each time, not just the
             ' new entry.
-            FlightLog = FlightLog & (DateTime.Now.ToString("HH:mm") + " Landing Gear Down @  " & FsuipcData.getAirspeed() & " " & "Knots" & " " & "and" & " " & FsuipcData.getaltitude() & " " & "Feet" & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog = PublicVariables.FlightLog & (DateTime.Now.ToString("HH:mm") + " Landing Gear Down @  " & FsuipcData.getAirspeed() & " " & "Knots" & " " & "and" & " " & FsuipcData.getaltitude() & " " & "Feet" & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             ' The ACARS text carries no timestamp and no "*" separator, and is sent with the
             ' current position.
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing Gear Down @  " & FsuipcData.getAirspeed() & " " & "Knots" & " " & "and" & " " & FsuipcData.getaltitude() & " " & "Feet")
@@ -53,8 +53,8 @@ Partial Public Class FrmMain
                 TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
                 TxtMainFlightLog.ScrollToCaret()
                 TxtMainFlightLog.Refresh()
-                FlightLog &= (DateTime.Now.ToString("HH:mm") + " Landing Gear Up @  " & FsuipcData.getAirspeed() & " " & "Knots" & " " & "and" & " " & FsuipcData.getaltitude() & " " & "Feet" & "*")
-                UiFunctions.FillXmlReport("log", FlightLog)
+                PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Landing Gear Up @  " & FsuipcData.getAirspeed() & " " & "Knots" & " " & "and" & " " & FsuipcData.getaltitude() & " " & "Feet" & "*")
+                UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
                 AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing Gear Up @  " & FsuipcData.getAirspeed() & " " & "Knots" & " " & "and" & " " & FsuipcData.getaltitude() & " " & "Feet")
             End If
         End If
@@ -70,8 +70,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Landing Lights ON at " & FsuipcData.getaltitude() & " " & "AGL" & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Landing Lights ON at " & FsuipcData.getaltitude() & " " & "AGL" & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing Lights switched ON at " & FsuipcData.getaltitude() & " " & "AGL")
         ElseIf chklandinglights.CheckState = CheckState.Checked And FsuipcData.getaltitude() > 10500 Then
             radiolandinglightonabove.Checked = True
@@ -81,8 +81,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Above FL100 you need to switch off the landing lights " & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Above FL100 you need to switch off the landing lights " & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing Lights ON above FL100 ")
         ElseIf chklandinglights.CheckState = CheckState.Unchecked Then
             Dim LandingLightsOffData = (DateTime.Now.ToString("HH:mm") + " Landing Lights OFF at " & FsuipcData.getaltitude() & " " & "AGL" & vbNewLine)
@@ -91,8 +91,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Landing Lights OFF at " & FsuipcData.getaltitude() & " " & "AGL" & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Landing Lights OFF at " & FsuipcData.getaltitude() & " " & "AGL" & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing Lights switched OFF at " & FsuipcData.getaltitude() & " " & "AGL")
         ElseIf chklandinglights.CheckState = CheckState.Unchecked And FsuipcData.getaltitude() < 9500 And chkonground.CheckState = CheckState.Unchecked Then
             radiolandinglaightoffbe.Checked = True
@@ -102,8 +102,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Below Fl100 you need to turn on the landing lights " & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Below Fl100 you need to turn on the landing lights " & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing light OFF Below Fl100 ")
         End If
     End Sub
@@ -123,8 +123,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Above FL100 you need to switch of the landing lights " & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Above FL100 you need to switch of the landing lights " & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing light ON Above FL100 ")
         ElseIf chklandinglights.CheckState = CheckState.Unchecked And FsuipcData.getaltitude() <= 0 Then
             'Do Nothing _____Ground
@@ -135,8 +135,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Below FL100 you need to turn on the landing lights " & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Below FL100 you need to turn on the landing lights " & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing light OFF Below FL100 ")
         End If
     End Sub
@@ -155,8 +155,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Above FL100 you need to switch of the landing lights " & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Above FL100 you need to switch of the landing lights " & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing light ON Above FL100 ")
         ElseIf chklandinglights.CheckState = CheckState.Unchecked And FsuipcData.getaltitude() <= 0 Then
             'Do Nothing _____Ground
@@ -167,8 +167,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Below FL100 you need to turn on the landing lights " & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Below FL100 you need to turn on the landing lights " & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing light OFF Below FL100 ")
         End If
     End Sub
@@ -184,8 +184,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Overspeed " & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Overspeed " & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             ChkFlightDataOverSpeed.Checked = True
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Overspeed")
         ElseIf ChkFlightDataOverSpeed.CheckState = CheckState.Unchecked And ChkFlightDataCrash.CheckState = CheckState.Unchecked Then
@@ -195,8 +195,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Recovered from Overspeed" & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Recovered from Overspeed" & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Recovered from Overspeed")
         End If
     End Sub
@@ -214,8 +214,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Paused" & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Paused" & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Paused")
         ElseIf ChkFlightDataFsPaused.CheckState = CheckState.Unchecked Then
             Dim Unpausedata = (DateTime.Now.ToString("HH:mm") + " Unpaused" & vbNewLine)
@@ -224,8 +224,8 @@ Partial Public Class FrmMain
             TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
             TxtMainFlightLog.ScrollToCaret()
             TxtMainFlightLog.Refresh()
-            FlightLog &= (DateTime.Now.ToString("HH:mm") + " Unpaused" & "*")
-            UiFunctions.FillXmlReport("log", FlightLog)
+            PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Unpaused" & "*")
+            UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Unpaused")
         End If
     End Sub
