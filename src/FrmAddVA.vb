@@ -4,6 +4,7 @@ Public Class FrmAddVa
     Private Sub BtnAddVaSave_Click(sender As Object, e As EventArgs) Handles BtnAddVaSave.Click
         ' Option Compare Text makes these page checks case-insensitive.
         If PublicVariables.FromPage = "ManageVA" Then
+            UiFunctions.AddVA(TxtAddVaName.Text, TxtAddVaWebsite.Text, TxtAddVaApiKey.Text)
             FrmManageVa.DataGridAllVas.DataSource = DBFunctions.ViewVas
 
         ElseIf PublicVariables.FromPage = "EditVA" Then

@@ -244,6 +244,21 @@ Partial Public Class FrmMain
         AboutBox.Show()
     End Sub
 
+    Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        UiFunctions.CreateVaDropDown(SelectVAToolStripMenuItem)
+        UiFunctions.ValueSelect()
+    End Sub
+
+    Private Sub AddVirtualAirlineToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddVirtualAirlineToolStripMenuItem.Click
+        ' An empty FromPage opens FrmAddVa in add mode.
+        PublicVariables.FromPage = ""
+        FrmAddVa.Show()
+    End Sub
+
+    Private Sub ManageVAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ManageVAsToolStripMenuItem.Click
+        FrmManageVa.Show()
+    End Sub
+
     ''' <summary>
     ''' Returns the form to its state before a flight: fields emptied, aircraft choices unlocked,
     ''' Start Flight shown again.

@@ -16,7 +16,7 @@ Namespace My
             IO.Directory.CreateDirectory(UiFunctions.path & "reports")
             IO.Directory.CreateDirectory(UiFunctions.path & "AirlineData")
             If Not IO.File.Exists(UiFunctions.path & "AirlineData\AirlineData.xml") Then
-                IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(MyApplication).Assembly.Location), "AirlineData", "AirlineData.xml"),
+                IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AirlineData", "AirlineData.xml"),
                              UiFunctions.path & "AirlineData\AirlineData.xml")
             End If
         End Sub

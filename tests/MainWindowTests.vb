@@ -3,17 +3,18 @@ Imports FSUIPC
 Public Class MainWindowTests
     <Fact>
     Public Sub MainWindowOpensWithItsMenusAndTabsAndAboutOpensTheAboutForm()
-        Dim main = Global.ZenroRio.My.MyProject.Forms.FrmMain
+        FreshDataFolder()
+        Dim main = Forms.FrmMain
         main.Show()
         Application.DoEvents()
         Assert.Equal({"Virtual Airline", "About", "Connect to FS"},
-                     main.MainMenu.Items.Cast(Of ToolStripItem).Where(Function(i) i.Visible).Select(Function(i) i.Text).ToArray())
+                     main.MainMenu.Items.Cast(Of ToolStripItem).Where(Function(i) i.Available).Select(Function(i) i.Text).ToArray())
         Assert.Equal({"Pilot Bids", "Flight Briefing", "Live Flight"},
                      main.NaviGationTabs.TabPages.Cast(Of TabPage).Select(Function(t) t.Text).ToArray())
 
         main.AboutToolStripMenuItem.PerformClick()
         Application.DoEvents()
-        Dim about = Global.ZenroRio.My.MyProject.Forms.AboutBox
+        Dim about = Forms.AboutBox
         Assert.True(about.Visible)
         Assert.Equal("ZenroRio", about.LblTitle.Text)
         about.BtnOK.PerformClick()

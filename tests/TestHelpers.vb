@@ -1,0 +1,39 @@
+Imports System.Reflection
+
+''' <summary>What the tests share: the program's forms, a fresh data folder, and the user's answers.</summary>
+Module TestHelpers
+    Function Forms() As Global.ZenroRio.My.MyProject.MyForms
+        Return Global.ZenroRio.My.MyProject.Forms
+    End Function
+
+    ''' <summary>The data folder as the program's start lays it out, with no airlines.</summary>
+    Sub FreshDataFolder()
+        If Directory.Exists(UiFunctions.path) Then Directory.Delete(UiFunctions.path, True)
+        Global.ZenroRio.My.MyApplication.PrepareDataFolder()
+    End Sub
+
+    ''' <summary>Runs the action, pressing OK on each message box it shows; returns their texts.</summary>
+    Function AnswerMessageBoxes(action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                    texts.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                    box.Close()
+                Next
+            End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+        Return texts
+    End Function
+
+    ''' <summary>Raises a control's event as the user's click or double click would.</summary>
+    Sub Raise(control As Control, onEvent As String, args As EventArgs)
+        control.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
+    End Sub
+End Module
