@@ -214,10 +214,12 @@ Module DBFunctions
         Dim sr As StreamReader
         Dim result As String
         Try
-            reqout = DirectCast(System.Net.WebRequest.Create("http://metar.vatsim.net/metar.php?id=" & icao), System.Net.HttpWebRequest)
+            ' The METAR service's base address is the MetarAddress setting of the program's config file.
+            reqout = DirectCast(System.Net.WebRequest.Create(System.Configuration.ConfigurationManager.AppSettings("MetarAddress") & "/metar.php?id=" & icao), System.Net.HttpWebRequest)
             resp = DirectCast(reqout.GetResponse(), System.Net.HttpWebResponse)
             sr = New StreamReader(resp.GetResponseStream())
             result = sr.ReadToEnd
+            sr.Close()
             Return result
         Catch ex As Exception
             Return "No metar available for " & icao

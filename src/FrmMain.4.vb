@@ -260,6 +260,53 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
+    ''' Loads the bid's flight (hidden FlightID column) into the Flight Briefing tab and into the
+    ''' values that the prefile and startflight read.
+    ''' </summary>
+    Private Sub DataGridBids_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridBids.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
+        PublicVariables.FlightInfo = DBFunctions.GetFlightInfo(DataGridBids.Rows(e.RowIndex).Cells("FlightID").Value.ToString)
+        Dim flight = PublicVariables.FlightInfo.data
+        TxtFlightBriefingAirline.Text = flight.airline.Name
+        TxtFlightBriefingFlightNumber.Text = flight.airline.icao & flight.FlightNumber
+        TxtFlightBriefingDeparture.Text = flight.DptAirportId
+        TxtFlightBriefingArrival.Text = flight.ArrAirportId
+        TxtFlightBriefingAlternate.Text = flight.AltAirportId
+        TxtFlightBriefingDepTime.Text = flight.DptTime
+        TxtFlightBriefingArrTime.Text = flight.ArrTime
+        TxtFlightBriefingSchedFlightTime.Text = flight.FlightTime
+        TxtFlightBriefingSchedAltitide.Text = flight.Level
+        TxtFlightBriefingtRoute.Text = flight.Route
+        PublicVariables.flight_id = flight.Id
+        PublicVariables.flightnumber = flight.FlightNumber
+        PublicVariables.airline_id = flight.AirlineId
+        PublicVariables.dpt_airport_id = flight.DptAirportId
+        PublicVariables.arr_airport_id = flight.ArrAirportId
+        PublicVariables.level = flight.Level
+        PublicVariables.route = flight.Route
+        PublicVariables.planned_flight_time = flight.FlightTime
+        PublicVariables.flightdistance = flight.Distance.Nmi
+        ' startflight empties the log under the airport ids but writes it under IcaoDep and
+        ' IcaoArr, so both name the same airports.
+        FsuipcData.IcaoDep = flight.DptAirportId
+        FsuipcData.IcaoArr = flight.ArrAirportId
+        CombSubFleet.DisplayMember = "Name"
+        CombSubFleet.DataSource = flight.Subfleets
+        NaviGationTabs.SelectedTab = TabBriefing
+    End Sub
+
+    Private Sub CombSubFleet_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CombSubFleet.SelectedIndexChanged
+        If CombSubFleet.SelectedItem Is Nothing Then Exit Sub
+        CombAircraft.DisplayMember = "Registration"
+        CombAircraft.DataSource = CombSubFleet.SelectedItem.Aircraft
+    End Sub
+
+    Private Sub CombAircraft_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CombAircraft.SelectedIndexChanged
+        If CombAircraft.SelectedItem Is Nothing Then Exit Sub
+        PublicVariables.aircraft_id = CombAircraft.SelectedItem.Id
+    End Sub
+
+    ''' <summary>
     ''' Returns the form to its state before a flight: fields emptied, aircraft choices unlocked,
     ''' Start Flight shown again.
     ''' </summary>

@@ -28,6 +28,8 @@ Module Functions
             Dim stream As Stream = webResponse.GetResponseStream()
             Dim reader As New StreamReader(stream)
             Dim DataRead As String = reader.ReadToEnd()
+            ' Closing hands the connection back; Mono keeps it, and at two per server the third request times out.
+            reader.Close()
             Dim XmlDoc As New XmlDocument
 
             Return DataRead

@@ -2,6 +2,27 @@ Imports System.Reflection
 
 ''' <summary>What the tests share: the program's forms, a fresh data folder, and the user's answers.</summary>
 Module TestHelpers
+    ''' <summary>The web API stand-in, started in-process; the tests' config points the METAR service at it too.</summary>
+    Public Const ServerAddress = "http://127.0.0.1:18090"
+    Private startedServer As Global.VaServer.VaServer
+
+    Function Server() As Global.VaServer.VaServer
+        If startedServer Is Nothing Then
+            startedServer = New Global.VaServer.VaServer(18090, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data.json"))
+            startedServer.Start()
+        End If
+        Return startedServer
+    End Function
+
+    ''' <summary>Adds an airline at the stand-in with the pilot's key, then chooses it under Select VA.</summary>
+    Sub SelectVa(apiKey As String)
+        Server()
+        FreshDataFolder()
+        UiFunctions.AddVA("Zenro Air", ServerAddress, apiKey)
+        Forms.FrmMain.Show()
+        Forms.FrmMain.SelectVAToolStripMenuItem.DropDownItems(0).PerformClick()
+    End Sub
+
     Function Forms() As Global.ZenroRio.My.MyProject.MyForms
         Return Global.ZenroRio.My.MyProject.Forms
     End Function
