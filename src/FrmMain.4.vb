@@ -229,10 +229,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub BtnStopFlightRecording_Click(sender As Object, e As EventArgs) Handles BtnStopFlightRecording.Click
-        ' Both timers stop before the report is filed, so no data read or position update runs
+        ' The timers stop before the report is filed, so no data read or position update runs
         ' during or after filing.
         TmrGetDataFromFs.Stop()
         TmrAcars.Stop()
+        TmrCheckPause.Stop()
         Acars.FileReport()
         ' Clear Information becomes available only once recording has stopped and the report has
         ' been filed.
@@ -304,6 +305,115 @@ Partial Public Class FrmMain
     Private Sub CombAircraft_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CombAircraft.SelectedIndexChanged
         If CombAircraft.SelectedItem Is Nothing Then Exit Sub
         PublicVariables.aircraft_id = CombAircraft.SelectedItem.Id
+    End Sub
+
+    Private Sub ConnectToFSToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConnectToFSToolStripMenuItem.Click
+        Try
+            FSUIPCConnection.Open()
+            FsuipcData.fsconectionstatus = True
+            FSuipcConnected.Visible = True
+        Catch ex As FSUIPCException
+            FsuipcData.fsconectionstatus = False
+            FSuipcConnected.Visible = False
+            MsgBox("Could not connect to the flight simulator: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub BtnStartFlight_Click(sender As Object, e As EventArgs) Handles BtnStartFlight.Click
+        ' The PIREP id that Prefile keeps names every ACARS call of the flight.
+        Acars.Prefile()
+        ' startflight keeps the start position, so the simulator is read first, as Acars does.
+        If FsuipcData.fsconectionstatus Then FSUIPCConnection.Process()
+        UiFunctions.startflight()
+        BtnStopFlightRecording.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Reads the simulator and sets the state controls, whose handlers log each change. The crash
+    ''' comes last, because its handler closes the report.
+    ''' </summary>
+    Private Sub TmrGetDataFromFs_Tick(sender As Object, e As EventArgs) Handles TmrGetDataFromFs.Tick
+        ' CheckState, not Checked: under Mono, setting Checked raises no CheckStateChanged.
+        If Not FsuipcData.fsconectionstatus Then Exit Sub
+        FSUIPCConnection.Process()
+        Dim lights As Integer = FsuipcData.lights.Value
+        Dim altitude As Integer = FsuipcData.getaltitude()
+        chkonground.CheckState = StateOf(FsuipcData.onground.Value = 1)
+        chkbrakes.CheckState = StateOf(FsuipcData.parkingbrake.Value = 32767)
+        chknavigation.CheckState = StateOf((lights And 1) <> 0)
+        ChkBeacon.CheckState = StateOf((lights And 2) <> 0)
+        chklandinglights.CheckState = StateOf((lights And 4) <> 0)
+        chktaxilights.CheckState = StateOf((lights And 8) <> 0)
+        chkstrobes.CheckState = StateOf((lights And 16) <> 0)
+        Engine1.CheckState = StateOf(FsuipcData.engine1.Value = 1)
+        Engine2.CheckState = StateOf(FsuipcData.engine2.Value = 1)
+        Engine3.CheckState = StateOf(FsuipcData.engine3.Value = 1)
+        Engine4.CheckState = StateOf(FsuipcData.engine4.Value = 1)
+        chkgear.CheckState = StateOf(FsuipcData.gear.Value > 0)
+        FlapsBar.Value = CInt(Math.Round(FsuipcData.flaps.Value * FlapsBar.Maximum / 16383))
+        ChkSpoilers.CheckState = StateOf(FsuipcData.spoilers.Value = 1)
+        ChkFlightDataStall.CheckState = StateOf(FsuipcData.stall.Value = 1)
+        ChkFlightDataOverSpeed.CheckState = StateOf(FsuipcData.overspeed.Value = 1)
+        ChkFlightDataSlew.CheckState = StateOf(FsuipcData.slew.Value <> 0)
+        txtsimrate.Text = FsuipcData.simrate.Value
+        chklandinglightonafl100.CheckState = StateOf(altitude > 10000)
+        chklandinglightoffbellowfl100.CheckState = StateOf(altitude < 10000)
+        TxtAlt.Text = altitude
+        Dim elapsed = FsuipcData.stopwatch.Elapsed
+        TxtMainFligtTime.Text = Math.Floor(elapsed.TotalHours) & ":" & elapsed.Minutes.ToString("00")
+        If TxtMainFuelStart.Text = "" Then TxtMainFuelStart.Text = FsuipcData.fuel.Value
+        FsuipcData.fuelconsumedlbs = TxtMainFuelStart.Text - FsuipcData.fuel.Value
+        FsuipcData.fuelconsumed = Math.Round(FsuipcData.fuelconsumedlbs * 0.45359237)
+        TxtMainFuelUsed.Text = FsuipcData.fuelconsumedlbs
+        ChkFlightDataCrash.CheckState = StateOf(FsuipcData.crashed.Value <> 0)
+    End Sub
+
+    Private Sub TmrCheckPause_Tick(sender As Object, e As EventArgs) Handles TmrCheckPause.Tick
+        ChkFlightDataFsPaused.CheckState = StateOf(FsuipcData.paused.Value <> 0)
+    End Sub
+
+    Private Shared Function StateOf(isOn As Boolean) As CheckState
+        Return If(isOn, CheckState.Checked, CheckState.Unchecked)
+    End Function
+
+    ''' <summary>
+    ''' Logs one event as the handlers beside it do: a line in the log file, the on-screen log,
+    ''' an entry in FlightLog with the XML report, and an ACARS event.
+    ''' </summary>
+    Private Sub LogEvent(entry As String)
+        My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), DateTime.Now.ToString("HH:mm") & " " & entry & vbNewLine, True)
+        UiFunctions.readLog()
+        TxtMainFlightLog.SelectionStart = TxtMainFlightLog.TextLength
+        TxtMainFlightLog.ScrollToCaret()
+        TxtMainFlightLog.Refresh()
+        PublicVariables.FlightLog &= DateTime.Now.ToString("HH:mm") & " " & entry & "*"
+        UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
+        Acars.AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), entry)
+    End Sub
+
+    Private Sub chkbrakes_CheckStateChanged(sender As Object, e As EventArgs) Handles chkbrakes.CheckStateChanged
+        If chkbrakes.CheckState = CheckState.Checked Then
+            LogEvent("Parking Brake Set")
+        ElseIf chkbrakes.CheckState = CheckState.Unchecked Then
+            LogEvent("Parking Brake Released")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Leaving the ground the first time is the takeoff; touching down after it is a landing, with
+    ''' its rate from the touchdown vertical speed.
+    ''' </summary>
+    Private Sub chkonground_CheckStateChanged(sender As Object, e As EventArgs) Handles chkonground.CheckStateChanged
+        If chkonground.CheckState = CheckState.Unchecked And FsuipcData.tookof = False Then
+            FsuipcData.tookof = True
+            FsuipcData.departed = True
+            TxtMainActDepTime.Text = DateTime.Now.ToString("HH:mm")
+            LogEvent("Take Off @ " & FsuipcData.getAirspeed() & " Knots")
+        ElseIf chkonground.CheckState = CheckState.Checked And FsuipcData.tookof = True Then
+            FsuipcData.LandingRate = Math.Round(FsuipcData.touchdownrate.Value / 256.0 * 60 * 3.28084)
+            TxtMainActArrivalTime.Text = DateTime.Now.ToString("HH:mm")
+            LogEvent("Landed @ " & FsuipcData.LandingRate & " fpm")
+        End If
     End Sub
 
     ''' <summary>

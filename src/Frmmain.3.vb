@@ -103,13 +103,14 @@ Partial Public Class FrmMain
             lblcrash.Visible = True
 
             lblcrash.Text = DateTime.Now.ToString("HH:mm") + " You Crashed "
-            ' Recording ends at the crash: flightstarted goes to "0" and both timers stop before
+            ' Recording ends at the crash: flightstarted goes to "0" and the timers stop before
             ' the final report entry is written.
             FsuipcData.flightstarted = "0"
             BtnStopFlightRecording.Visible = False
             BtnClearInformation.Enabled = True
             TmrAcars.Stop()
             TmrGetDataFromFs.Stop()
+            TmrCheckPause.Stop()
             FsuipcData.endtime = DateTime.Now
             ' The label must be set before the closing entry is built, because that entry reads
             ' its flight time back from this label's text.
@@ -130,7 +131,7 @@ Partial Public Class FrmMain
             Dim data As Byte() = Encoding.UTF8.GetBytes("")
             ' This runs after the report has been closed and the crash event sent, and targets the
             ' PIREP given by PublicVariables.PirepID in the path.
-            Dim send = Functions.SendRequest(PublicVariables.VaAddress, PublicVariables.VaAppi, "/api/pireps/" & PublicVariables.PirepID & "/file", data)
+            Dim send = Functions.SendRequest(PublicVariables.VaAddress, PublicVariables.VaAppi, "pireps/" & PublicVariables.PirepID & "/file", data)
         End If
     End Sub
     ''' <summary>

@@ -155,7 +155,8 @@ ErrorHandler:
         FsuipcData.FpFlightLevel = FrmMain.TxtFlightBriefingSchedAltitide.Text
         FrmMain.TmrGetDataFromFs.Start()
         FrmMain.TmrAcars.Start()
-        FsuipcData.stopwatch.Start()
+        FrmMain.TmrCheckPause.Start()
+        FsuipcData.stopwatch.Restart()
 
         ' The skeleton must exist before the FillXmlReport calls below, which load and re-save
         ' this file for each field.
