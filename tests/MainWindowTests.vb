@@ -24,16 +24,13 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub GettersConvertRawOffsetsFromTheSimulator()
-        Dim sim = IO.Path.GetTempFileName()
         ' 51.5 N, 0.25 W, 1000 m, heading 90, 250 kt indicated, 100 m/s ground speed, 5 m/s climb.
-        File.WriteAllLines(sim, {
-            "0560=" & CLng(51.5 * 10001750.0 * 65536.0 * 65536.0 / 90),
-            "0568=" & CLng(-0.25 * 65536.0 * 65536.0 * 65536.0 * 65536.0 / 360),
-            "0570=" & CLng(1000 * 65536.0 * 65536.0),
-            "0580=" & CLng(90 * 65536.0 * 65536.0 / 360),
-            "02BC=" & 250 * 128, "02B4=" & 100 * 65536, "02C8=" & 5 * 256,
-            "3D00=Test Aircraft"})
-        Environment.SetEnvironmentVariable("FSUIPC_SIM_FILE", sim)
+        Simulate("0560=" & CLng(51.5 * 10001750.0 * 65536.0 * 65536.0 / 90),
+                 "0568=" & CLng(-0.25 * 65536.0 * 65536.0 * 65536.0 * 65536.0 / 360),
+                 "0570=" & CLng(1000 * 65536.0 * 65536.0),
+                 "0580=" & CLng(90 * 65536.0 * 65536.0 / 360),
+                 "02BC=" & 250 * 128, "02B4=" & 100 * 65536, "02C8=" & 5 * 256,
+                 "3D00=Test Aircraft")
         FSUIPCConnection.Open()
         FsuipcData.fsconectionstatus = True
         FSUIPCConnection.Process()

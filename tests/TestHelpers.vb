@@ -18,6 +18,7 @@ Module TestHelpers
     Sub SelectVa(apiKey As String)
         Server()
         FreshDataFolder()
+        Forms.FrmMain.Close()
         UiFunctions.AddVA("Zenro Air", ServerAddress, apiKey)
         Forms.FrmMain.Show()
         Forms.FrmMain.SelectVAToolStripMenuItem.DropDownItems(0).PerformClick()
@@ -53,8 +54,15 @@ Module TestHelpers
         Return texts
     End Function
 
-    ''' <summary>Raises a control's event as the user's click or double click would.</summary>
-    Sub Raise(control As Control, onEvent As String, args As EventArgs)
-        control.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
+    ''' <summary>Raises an event of a control or timer as a click, a double click or a tick would.</summary>
+    Sub Raise(target As Object, onEvent As String, args As EventArgs)
+        target.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>Sets the FSUIPC stand-in's simulator: offset=value lines, read again at each Process.</summary>
+    Sub Simulate(ParamArray offsets As String())
+        Dim simFile = IO.Path.Combine(IO.Path.GetTempPath(), "zenrorio-tests-sim.txt")
+        File.WriteAllLines(simFile, offsets)
+        Environment.SetEnvironmentVariable("FSUIPC_SIM_FILE", simFile)
     End Sub
 End Module
