@@ -53,6 +53,15 @@ Public Class VirtualAirlineTests
         Assert.Equal({"Gamma Air"}, FileNames())
         Assert.Equal({"Gamma Air"}, MenuNames())
         Assert.Equal(1, manage.DataGridAllVas.Rows.Count)
+
+        manage.BtnAdd.PerformClick()
+        Dim add = Forms.FrmAddVa
+        add.TxtAddVaName.Text = "Delta Air"
+        add.TxtAddVaWebsite.Text = "http://localhost:4"
+        add.TxtAddVaApiKey.Text = "key-d"
+        AnswerMessageBoxes(Sub() add.BtnAddVaSave.PerformClick())
+        Assert.Equal({"Gamma Air", "Delta Air"}, FileNames())
+        Assert.Equal(2, manage.DataGridAllVas.Rows.Count)
         manage.Close()
     End Sub
 
