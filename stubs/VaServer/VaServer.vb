@@ -24,10 +24,6 @@ Public Class VaServer
         worker.Start()
     End Sub
 
-    Public Sub [Stop]()
-        listener.Close()
-    End Sub
-
     Private Sub Serve()
         While listener.IsListening
             Dim context As HttpListenerContext
