@@ -333,7 +333,6 @@ Partial Public Class FrmMain
     ''' comes last, because its handler closes the report.
     ''' </summary>
     Private Sub TmrGetDataFromFs_Tick(sender As Object, e As EventArgs) Handles TmrGetDataFromFs.Tick
-        ' CheckState, not Checked: under Mono, setting Checked raises no CheckStateChanged.
         If Not FsuipcData.fsconectionstatus Then Exit Sub
         FSUIPCConnection.Process()
         Dim lights As Integer = FsuipcData.lights.Value
@@ -372,6 +371,10 @@ Partial Public Class FrmMain
         ChkFlightDataFsPaused.CheckState = StateOf(FsuipcData.paused.Value <> 0)
     End Sub
 
+    ''' <summary>
+    ''' The state controls are set through CheckState, not Checked: under Mono, setting Checked
+    ''' raises no CheckStateChanged.
+    ''' </summary>
     Private Shared Function StateOf(isOn As Boolean) As CheckState
         Return If(isOn, CheckState.Checked, CheckState.Unchecked)
     End Function
@@ -410,7 +413,7 @@ Partial Public Class FrmMain
             TxtMainActDepTime.Text = DateTime.Now.ToString("HH:mm")
             LogEvent("Take Off @ " & FsuipcData.getAirspeed() & " Knots")
         ElseIf chkonground.CheckState = CheckState.Checked And FsuipcData.tookof = True Then
-            FsuipcData.LandingRate = Math.Round(FsuipcData.touchdownrate.Value / 256.0 * 60 * 3.28084)
+            FsuipcData.LandingRate = FsuipcData.FeetPerMinute(FsuipcData.touchdownrate.Value)
             TxtMainActArrivalTime.Text = DateTime.Now.ToString("HH:mm")
             LogEvent("Landed @ " & FsuipcData.LandingRate & " fpm")
         End If

@@ -65,7 +65,12 @@ Module FsuipcData
 
     ''' <summary>Feet per minute, climbing positive.</summary>
     Function getverticalspeed() As Integer
-        Return CInt(Math.Round(verticalspeed.Value / 256.0 * 60 * 3.28084))
+        Return FeetPerMinute(verticalspeed.Value)
+    End Function
+
+    ''' <summary>A vertical speed offset (metres per second * 256) in feet per minute.</summary>
+    Function FeetPerMinute(raw As Integer) As Integer
+        Return CInt(Math.Round(raw / 256.0 * 60 * 3.28084))
     End Function
 
     ''' <summary>Knots.</summary>
