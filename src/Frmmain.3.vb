@@ -107,7 +107,7 @@ Partial Public Class FrmMain
             ' the final report entry is written.
             FsuipcData.flightstarted = "0"
             BtnStopFlightRecording.Visible = False
-            BtnClearInformation.Enabled = True
+            BtnClearInformation.Visible = True
             TmrAcars.Stop()
             TmrGetDataFromFs.Stop()
             TmrCheckPause.Stop()

@@ -96,5 +96,6 @@ Public Class FlightTests
         Assert.EndsWith("</xmlreport>", XDocument.Load(UiFunctions.reportname("EGLL", "LFPG")).Root.Element("log").Value)
         Assert.False(Main.TmrGetDataFromFs.Enabled Or Main.TmrAcars.Enabled Or Main.TmrCheckPause.Enabled)
         Assert.True(Main.lblcrash.Visible)
+        Assert.True(Main.BtnClearInformation.Visible)
     End Sub
 End Class
