@@ -55,7 +55,7 @@ Module DBFunctions
             Dim FlightTimeColumn As New DataColumn("Arrival")
             Dim FlightTypeColumn As New DataColumn("Flight Time")
 
-            Dim Results As String = "" & Chr(0)
+            Dim Results As String = ""
 
             BidsFlightsDataTable.Columns.Add(FlightNumberColumn)
             BidsFlightsDataTable.Columns.Add(AircraftColumn)
@@ -85,7 +85,7 @@ Module DBFunctions
                 row("Flight Time") = Fligth.data.FlightTime
                 BidsFlightsDataTable.Rows.Add(row)
 
-                Results = "" & Chr(0)
+                Results = ""
 
             Next
 

@@ -47,19 +47,22 @@ Module Flightlog
     ''' </summary>
     Sub pirepdecode(ByVal data As String)
 
+        Dim textReader As XmlTextReader = Nothing
         Try
-            Dim textReader As New XmlTextReader(data)
+            textReader = New XmlTextReader(data)
             ' A DOCTYPE is skipped instead of processed.
             textReader.DtdProcessing = DtdProcessing.Ignore
             Dim reader As XmlReader = textReader
-            While (reader.Read())
+            Dim moved As Boolean = False
+            While (moved OrElse reader.Read())
+                ' ReadInnerXml leaves the reader on the node after the element's end tag, which
+                ' may be the next element: the loop then handles that node instead of reading past it.
+                Dim at = textReader.LineNumber & ":" & textReader.LinePosition
                 Select Case reader.NodeType
                     Case XmlNodeType.Element
 
                         If reader.Name = "PilotID" Then
-                            ' ReadInnerXml returns child markup as well as text. It leaves the
-                            ' reader on the node after the end tag, which the loop's Read then
-                            ' moves past.
+                            ' ReadInnerXml returns child markup as well as text.
                             xmlpilotid = reader.ReadInnerXml.ToString()
                         End If
 
@@ -129,7 +132,7 @@ Module Flightlog
                         End If
 
                 End Select
-
+                moved = (textReader.LineNumber & ":" & textReader.LinePosition) <> at
             End While
             reader.Close()
 
@@ -137,6 +140,8 @@ Module Flightlog
         Catch ex As Exception
             ' Fields already filled before the error keep their new values.
             MsgBox("Flight Log is not corect" & ex.Message)
+        Finally
+            If textReader IsNot Nothing Then textReader.Close()
         End Try
 
     End Sub

@@ -61,9 +61,9 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub chklandinglights_CheckStateChanged(sender As Object, e As EventArgs) Handles chklandinglights.CheckStateChanged
-        ' Any switch-on lands here regardless of altitude, and any switch-off lands in the
-        ' Unchecked branch below, including on the ground.
-        If chklandinglights.CheckState = CheckState.Checked Then
+        ' A switch-on above 10500 ft and a switch-off in the air below 9500 ft get the FL100
+        ' warning instead of the plain ON or OFF entry.
+        If chklandinglights.CheckState = CheckState.Checked And FsuipcData.getaltitude() <= 10500 Then
             Dim LandingLightsOnData = (DateTime.Now.ToString("HH:mm") + " Landing Lights ON at " & FsuipcData.getaltitude() & " " & "AGL" & vbNewLine)
             My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), LandingLightsOnData, True)
             UiFunctions.readLog()
@@ -84,7 +84,7 @@ Partial Public Class FrmMain
             PublicVariables.FlightLog &= (DateTime.Now.ToString("HH:mm") + " Above FL100 you need to switch off the landing lights " & "*")
             UiFunctions.FillXmlReport("log", PublicVariables.FlightLog)
             AcarsEventUpdateSub(FsuipcData.getlatitude(), FsuipcData.getlongitude(), "Landing Lights ON above FL100 ")
-        ElseIf chklandinglights.CheckState = CheckState.Unchecked Then
+        ElseIf chklandinglights.CheckState = CheckState.Unchecked And (FsuipcData.getaltitude() >= 9500 Or chkonground.CheckState = CheckState.Checked) Then
             Dim LandingLightsOffData = (DateTime.Now.ToString("HH:mm") + " Landing Lights OFF at " & FsuipcData.getaltitude() & " " & "AGL" & vbNewLine)
             My.Computer.FileSystem.WriteAllText(UiFunctions.logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), LandingLightsOffData, True)
             UiFunctions.readLog()

@@ -23,6 +23,7 @@ Public Class FrmManageVa
     ''' and Edit read, so the grid's column order must stay as ViewVas returns it.
     ''' </summary>
     Private Sub DataGridAllVas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridAllVas.CellClick
+        If DataGridAllVas.CurrentCell Is Nothing Then Exit Sub
         Dim tmp As Integer = DataGridAllVas.CurrentCell.RowIndex
         VaName = DataGridAllVas.Rows(tmp).Cells(0).Value.ToString
         VaAddress = DataGridAllVas.Rows(tmp).Cells(1).Value.ToString

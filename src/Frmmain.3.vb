@@ -114,9 +114,9 @@ Partial Public Class FrmMain
             FsuipcData.endtime = DateTime.Now
             ' The label must be set before the closing entry is built, because that entry reads
             ' its flight time back from this label's text.
-            TxtMainFligtTime.Text = FsuipcData.endtime.ToString("HH:mm")
+            TxtMainFligtTime.Text = Math.Floor(FsuipcData.stopwatch.Elapsed.TotalHours) & ":" & FsuipcData.stopwatch.Elapsed.Minutes.ToString("00")
 
-            ' This entry closes the log element and the whole report, adding fuel used, the end
+            ' This entry closes the log element and the whole report, adding fuel used, the flight
             ' time and the landing rate. Anything appended to FlightLog after it falls outside the
             ' closing xmlreport tag, so the crash must remain the last report entry.
             Dim log = DateTime.Now.ToString("HH:mm") + " You Crashed </log>" + vbNewLine +

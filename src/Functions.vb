@@ -34,6 +34,7 @@ Module Functions
 
             Return DataRead
         Else
+            webResponse.GetResponseStream().Close()
             Throw New Exception("Could not retrieve document from the URL, response code: " & webResponse.StatusCode)
         End If
     End Function

@@ -61,13 +61,13 @@ Module UiFunctions
     End Sub
     Public Sub CreateVaDropDown(ByRef ToolStripName)
 
+        Dim fs As FileStream = Nothing
         Try
             Dim strpath As String
             Dim xml As XmlDocument = New XmlDocument()
             ' Items are cleared first so rebuilding after an add or delete doesn't list airlines
             ' twice.
             ToolStripName.DropDownItems.clear()
-            Dim fs As FileStream
             fs = New FileStream(path & "AirlineData\AirlineData.xml", FileMode.Open, FileAccess.Read)
             xml.Load(fs)
             Dim ndlist As XmlNodeList = xml.GetElementsByTagName("Airline")
@@ -75,19 +75,16 @@ Module UiFunctions
                 ' Child nodes are read by position: 0 name, 1 website, 2 API key, the order AddVA
                 ' writes them.
                 strpath = ndlist(x).ChildNodes.Item(0).InnerText.Trim
-                ' The caption drops anything after the last dot or up to a backslash, e.g.
-                ' "Air.One" shows as "Air"; the Tag keeps the full name.
-                Dim newToolStripMenuItem As New ToolStripMenuItem(IO.Path.GetFileNameWithoutExtension(ndlist(x).ChildNodes.Item(0).InnerText.Trim))
+                Dim newToolStripMenuItem As New ToolStripMenuItem(strpath)
                 ' Name, website and API key are packed tab-separated for VaItem_Click to split; a
                 ' tab inside any value would shift the fields.
                 newToolStripMenuItem.Tag = ndlist(x).ChildNodes.Item(0).InnerText.Trim & vbTab & ndlist(x).ChildNodes.Item(1).InnerText.Trim & vbTab & ndlist(x).ChildNodes.Item(2).InnerText.Trim
                 ToolStripName.DropDownItems.Add(newToolStripMenuItem)
                 AddHandler newToolStripMenuItem.Click, AddressOf VaItem_Click
             Next x
-            fs.Close()
 
         Finally
-
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
     Private Sub VaItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -245,7 +242,7 @@ ErrorHandler:
             Math.Cos(deg2rad(lat1)) *
             Math.Cos(deg2rad(lat2)) *
             Math.Cos(deg2rad(theta))
-        dist = Math.Acos(dist)
+        dist = Math.Acos(Math.Min(dist, 1))
         dist = rad2deg(dist)
         ' Degrees times 60 nautical miles per degree times 1.1515 gives statute miles; 1 degree is
         ' about 69.09 miles, times 0.8684 is about 60 nautical miles.

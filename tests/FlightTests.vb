@@ -77,6 +77,19 @@ Public Class FlightTests
     End Sub
 
     <Fact>
+    Public Sub LandingLightsSwitchedAgainstTheFL100RuleAreWarned()
+        Dim pirep = StartFlight()
+        Dim feet = Function(ft As Integer) "0570=" & CLng(ft * 0.3048 * 65536.0 * 65536.0)
+        Tick("0366=0", feet(12000))
+        Tick("0366=0", feet(12000), "0D0C=4")
+        Assert.True(Main.radiolandinglightonabove.Checked)
+        Tick("0366=0", feet(5000), "0D0C=4")
+        Tick("0366=0", feet(5000))
+        Assert.True(Main.radiolandinglaightoffbe.Checked)
+        Assert.Equal({"Parking Brake Set", "Take Off @ 0 Knots", "Landing Lights ON above FL100 ", "Landing light OFF Below Fl100 "}, Events(pirep))
+    End Sub
+
+    <Fact>
     Public Sub StopRecordingFilesThePirepWithTheFuelUsed()
         Dim pirep = StartFlight()
         Tick("126C=8200")
@@ -93,9 +106,20 @@ Public Class FlightTests
         Tick("0840=1")
         Assert.Equal("filed", CStr(pirep("state")))
         Assert.Contains("Crashed !!", Events(pirep))
-        Assert.EndsWith("</xmlreport>", XDocument.Load(UiFunctions.reportname("EGLL", "LFPG")).Root.Element("log").Value)
+        Dim log = XDocument.Load(UiFunctions.reportname("EGLL", "LFPG")).Root.Element("log").Value
+        Assert.EndsWith("</xmlreport>", log)
+        ' The flight time is the time flown, not the clock time of the crash.
+        Assert.Contains("<Flighttime>0:00</Flighttime>", log)
         Assert.False(Main.TmrGetDataFromFs.Enabled Or Main.TmrAcars.Enabled Or Main.TmrCheckPause.Enabled)
         Assert.True(Main.lblcrash.Visible)
         Assert.True(Main.BtnClearInformation.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub AFlightLogIsReadWhateverTheOrderAndSpacingOfItsElements()
+        Dim logFile = IO.Path.GetTempFileName()
+        File.WriteAllText(logFile, "<pirep><Flighttime>1:05</Flighttime><PilotID>ZRA007</PilotID></pirep>")
+        Flightlog.pirepdecode(logFile)
+        Assert.Equal({"1:05", "ZRA007"}, {Flightlog.xmlflighttime, Flightlog.xmlpilotid})
     End Sub
 End Class

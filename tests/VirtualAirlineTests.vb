@@ -22,6 +22,11 @@ Public Class VirtualAirlineTests
     Public Sub AddEditAndDeleteKeepTheFileTheListAndTheMenuInStep()
         FreshDataFolder()
         Forms.FrmMain.Show()
+        ' A click on a column header of the empty list (row -1, which Mono's grid never raises) selects nothing.
+        Forms.FrmMain.ManageVAsToolStripMenuItem.PerformClick()
+        Dim empty = Forms.FrmManageVa
+        empty.GetType().GetMethod("DataGridAllVas_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(empty, {empty.DataGridAllVas, New DataGridViewCellEventArgs(0, -1)})
+        empty.Close()
         AddThroughMenu("Alpha Air", "http://localhost:1", "key-a")
         AddThroughMenu("Beta Air", "http://localhost:2", "key-b")
         Assert.Equal({"Alpha Air", "Beta Air"}, FileNames())
