@@ -118,7 +118,7 @@ Module Acars
         SendRequestResults = JsonHelper.ToClass(Of JsonResults)(
                     SendRequest(
                                 PublicVariables.VaAddress,
-                                PublicVariables.VaAppi,
+                                PublicVariables.VaApiKey,
                                 "pireps/" & PublicVariables.PirepID & "/acars/position", message))
 
     End Sub
@@ -233,7 +233,7 @@ Module Acars
         SendRequestResults = JsonHelper.ToClass(Of JsonResults)(
                     SendRequest(
                                 PublicVariables.VaAddress,
-                                PublicVariables.VaAppi,
+                                PublicVariables.VaApiKey,
                                 "pireps/" & PublicVariables.PirepID & "/acars/events", message))
 
     End Sub
@@ -251,7 +251,7 @@ Module Acars
 
 
         Dim SendRequestResults As JsonResults
-        SendRequestResults = JsonHelper.ToClass(Of JsonResults)(SendRequest(PublicVariables.VaAddress, PublicVariables.VaAppi, "pireps/prefile", message))
+        SendRequestResults = JsonHelper.ToClass(Of JsonResults)(SendRequest(PublicVariables.VaAddress, PublicVariables.VaApiKey, "pireps/prefile", message))
         PublicVariables.PirepID = SendRequestResults.Data.Id
         Prefile = PublicVariables.PirepID
 
@@ -268,7 +268,7 @@ Module Acars
 
         Dim SendRequestResults As JsonResults
         SendRequestResults = JsonHelper.ToClass(Of JsonResults) _
-        (SendRequest(PublicVariables.VaAddress, PublicVariables.VaAppi, "pireps/" & PublicVariables.PirepID & "/file", message))
+        (SendRequest(PublicVariables.VaAddress, PublicVariables.VaApiKey, "pireps/" & PublicVariables.PirepID & "/file", message))
         ' Returns the whole parsed response, not just an id.
         FileReport = SendRequestResults
 

@@ -146,7 +146,7 @@ Module DBFunctions
         ' The parsed search result is kept in PublicVariables.Flights. The departure filter is
         ' fixed in the query string.
         PublicVariables.Flights = JsonHelper.ToClass(Of JsonResults) _
-            (GetPageAsStringByFunction(PublicVariables.VaAddress, PublicVariables.VaAppi, "flights/search?depicao=KAUS", ""))
+            (GetPageAsStringByFunction(PublicVariables.VaAddress, PublicVariables.VaApiKey, "flights/search?depicao=KAUS", ""))
 
 
         'Create the datable
@@ -193,7 +193,7 @@ Module DBFunctions
     End Sub
 
     Function GetFlightInfo(FlightID As String)
-        Dim PageAsString As String = GetPageAsStringByFunction(PublicVariables.VaAddress, PublicVariables.VaAppi, "flights/" & FlightID, "")
+        Dim PageAsString As String = GetPageAsStringByFunction(PublicVariables.VaAddress, PublicVariables.VaApiKey, "flights/" & FlightID, "")
         ' Shows the raw response before parsing, so the text stays visible even if parsing fails.
         ' This touches a form control and must run on the UI thread.
         FrmMain.RichTextBox1.Text = PageAsString

@@ -30,7 +30,7 @@ Public Class FrmAddVa
         If PublicVariables.FromPage = "EditVA" Then
             TxtAddVaName.Text = PublicVariables.VaName
             TxtAddVaWebsite.Text = PublicVariables.VaAddress
-            TxtAddVaApiKey.Text = PublicVariables.VaAppi
+            TxtAddVaApiKey.Text = PublicVariables.VaApiKey
         Else
             TxtAddVaName.Text = ""
             TxtAddVaWebsite.Text = ""

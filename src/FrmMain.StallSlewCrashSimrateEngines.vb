@@ -131,7 +131,7 @@ Partial Public Class FrmMain
             Dim data As Byte() = Encoding.UTF8.GetBytes("")
             ' This runs after the report has been closed and the crash event sent, and targets the
             ' PIREP given by PublicVariables.PirepID in the path.
-            Dim send = Functions.SendRequest(PublicVariables.VaAddress, PublicVariables.VaAppi, "pireps/" & PublicVariables.PirepID & "/file", data)
+            Dim send = Functions.SendRequest(PublicVariables.VaAddress, PublicVariables.VaApiKey, "pireps/" & PublicVariables.PirepID & "/file", data)
         End If
     End Sub
     ''' <summary>

@@ -19,7 +19,7 @@ Public Class FrmManageVa
     End Sub
 
     ''' <summary>
-    ''' Copies columns 0, 1 and 2 of the clicked row into VaName, VaAddress and VaAppi, which Delete
+    ''' Copies columns 0, 1 and 2 of the clicked row into VaName, VaAddress and VaApiKey, which Delete
     ''' and Edit read, so the grid's column order must stay as ViewVas returns it.
     ''' </summary>
     Private Sub DataGridAllVas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridAllVas.CellClick
@@ -27,7 +27,7 @@ Public Class FrmManageVa
         Dim tmp As Integer = DataGridAllVas.CurrentCell.RowIndex
         VaName = DataGridAllVas.Rows(tmp).Cells(0).Value.ToString
         VaAddress = DataGridAllVas.Rows(tmp).Cells(1).Value.ToString
-        VaAppi = DataGridAllVas.Rows(tmp).Cells(2).Value.ToString
+        VaApiKey = DataGridAllVas.Rows(tmp).Cells(2).Value.ToString
     End Sub
 
     Private Sub BtnEdit_Click(sender As Object, e As EventArgs) Handles BtnEdit.Click

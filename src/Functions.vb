@@ -16,8 +16,7 @@ Module Functions
 
         req.Method = "GET"
         req.ContentType = "application/json"
-        Dim apiooi As String = ApiKey
-        req.Headers("X-API-Key") = apiooi
+        req.Headers("X-API-Key") = ApiKey
         ' GetResponse throws WebException on 4xx or 5xx statuses, so the Else branch only sees
         ' other non-OK codes.
         Dim webResponse As HttpWebResponse = req.GetResponse
@@ -47,8 +46,7 @@ Module Functions
         request.Method = "POST"
         request.ContentType = "application/json"
 
-        Dim apiooi As String = ApiKey
-        request.Headers("X-API-Key") = apiooi
+        request.Headers("X-API-Key") = ApiKey
 
         Dim dataStream As Stream = request.GetRequestStream()
         dataStream.Write(jsonDataBytes, 0, jsonDataBytes.Length)

@@ -1,6 +1,6 @@
 Imports Newtonsoft.Json
 Module PublicVariables
-    Public VaName, VaAddress, VaAppi As String
+    Public VaName, VaAddress, VaApiKey As String
     '**************Json results**************************
     Public UserResult, PilotBids, Flights, FlightInfo As Object
     '****************************************************

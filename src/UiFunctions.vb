@@ -95,8 +95,8 @@ Module UiFunctions
         output = datatext.Split(vbTab)
         PublicVariables.VaName = output(0)
         PublicVariables.VaAddress = (output(1))
-        PublicVariables.VaAppi = (output(2))
-        PublicVariables.UserResult = JsonHelper.ToClass(Of JsonResults)(Functions.GetPageAsStringByFunction(PublicVariables.VaAddress, PublicVariables.VaAppi, "user", ""), Nothing)
+        PublicVariables.VaApiKey = (output(2))
+        PublicVariables.UserResult = JsonHelper.ToClass(Of JsonResults)(Functions.GetPageAsStringByFunction(PublicVariables.VaAddress, PublicVariables.VaApiKey, "user", ""), Nothing)
         FrmMain.ToolStripStatusNameLabel.Text = PublicVariables.UserResult.data.name & " located at " & PublicVariables.UserResult.data.CurrAirport
         PublicVariables.PilotBids = PublicVariables.UserResult.data.bids
         FrmMain.DataGridBids.DataSource = DBFunctions.GetAllBids()
@@ -167,7 +167,7 @@ ErrorHandler:
         ' match.
         My.Computer.FileSystem.WriteAllText(logname(FsuipcData.IcaoDep, FsuipcData.IcaoArr), logtext, True)
 
-        FillXmlReport("ApiKey", PublicVariables.VaAppi)
+        FillXmlReport("ApiKey", PublicVariables.VaApiKey)
         FillXmlReport("PirepId", PublicVariables.PirepID)
         FillXmlReport("Departure", PublicVariables.dpt_airport_id)
         FillXmlReport("Destination", PublicVariables.arr_airport_id)
