@@ -3,8 +3,7 @@ Imports System.Runtime.CompilerServices
 Imports System.Xml
 
 ''' <summary>
-''' Column names are the string literals; the variable names do not match them. Columns appear in
-''' the order they are added.
+''' Columns appear in the order they are added.
 ''' </summary>
 Module DBFunctions
     Public AirplanesDataTable As New DataTable("Airplanes")
@@ -16,24 +15,24 @@ Module DBFunctions
     Function CreateAirplaneDatatable()
 
 
-        Dim subfleet_airlineColumn As New DataColumn("id")
-        Dim AirportColumn As New DataColumn("subfleet_id")
-        Dim NameColumn As New DataColumn("icao")
-        Dim RegistratonColumn As New DataColumn("airport_id")
-        Dim TailNumberColumn As New DataColumn("name")
+        Dim IdColumn As New DataColumn("id")
+        Dim SubfleetIdColumn As New DataColumn("subfleet_id")
+        Dim IcaoColumn As New DataColumn("icao")
+        Dim AirportIdColumn As New DataColumn("airport_id")
+        Dim NameColumn As New DataColumn("name")
 
-        Dim activeColumn As New DataColumn("registration")
-        Dim notesColumn As New DataColumn("tail_number")
-        Dim lastRecordColumn As New DataColumn("active")
+        Dim RegistrationColumn As New DataColumn("registration")
+        Dim TailNumberColumn As New DataColumn("tail_number")
+        Dim ActiveColumn As New DataColumn("active")
 
-        AirplanesDataTable.Columns.Add(subfleet_airlineColumn)
-        AirplanesDataTable.Columns.Add(AirportColumn)
+        AirplanesDataTable.Columns.Add(IdColumn)
+        AirplanesDataTable.Columns.Add(SubfleetIdColumn)
+        AirplanesDataTable.Columns.Add(IcaoColumn)
+        AirplanesDataTable.Columns.Add(AirportIdColumn)
         AirplanesDataTable.Columns.Add(NameColumn)
-        AirplanesDataTable.Columns.Add(RegistratonColumn)
+        AirplanesDataTable.Columns.Add(RegistrationColumn)
         AirplanesDataTable.Columns.Add(TailNumberColumn)
-        AirplanesDataTable.Columns.Add(activeColumn)
-        AirplanesDataTable.Columns.Add(notesColumn)
-        AirplanesDataTable.Columns.Add(lastRecordColumn)
+        AirplanesDataTable.Columns.Add(ActiveColumn)
 
         Return AirplanesDataTable
 
@@ -48,31 +47,31 @@ Module DBFunctions
 
             Dim BidsFlightsDataTable As New DataTable("bids")
 
-            Dim FlightNumberColumn As New DataColumn("FlightID")
-            Dim AircraftColumn As New DataColumn("Flight Number")
-            Dim DepartureColumn As New DataColumn("Aircraft")
-            Dim ArrivalColumn As New DataColumn("Departure")
-            Dim FlightTimeColumn As New DataColumn("Arrival")
-            Dim FlightTypeColumn As New DataColumn("Flight Time")
+            Dim FlightIdColumn As New DataColumn("FlightID")
+            Dim FlightNumberColumn As New DataColumn("Flight Number")
+            Dim AircraftColumn As New DataColumn("Aircraft")
+            Dim DepartureColumn As New DataColumn("Departure")
+            Dim ArrivalColumn As New DataColumn("Arrival")
+            Dim FlightTimeColumn As New DataColumn("Flight Time")
 
             Dim Results As String = ""
 
+            BidsFlightsDataTable.Columns.Add(FlightIdColumn)
             BidsFlightsDataTable.Columns.Add(FlightNumberColumn)
             BidsFlightsDataTable.Columns.Add(AircraftColumn)
             BidsFlightsDataTable.Columns.Add(DepartureColumn)
             BidsFlightsDataTable.Columns.Add(ArrivalColumn)
             BidsFlightsDataTable.Columns.Add(FlightTimeColumn)
-            BidsFlightsDataTable.Columns.Add(FlightTypeColumn)
 
             For Each Bid In PublicVariables.PilotBids
                 ' One web request per bid, so load time grows with the number of bids.
-                Dim Fligth = GetFlightInfo(Bid.FlightId)
+                Dim Flight = GetFlightInfo(Bid.FlightId)
 
                 Dim row As DataRow = BidsFlightsDataTable.NewRow
                 row("FlightID") = Bid.FlightId
-                row("Flight Number") = Fligth.data.airline.icao & Fligth.data.FlightNumber
+                row("Flight Number") = Flight.data.airline.icao & Flight.data.FlightNumber
 
-                For Each Subfleet In Fligth.data.Subfleets
+                For Each Subfleet In Flight.data.Subfleets
                     ' Each type is prepended, so the last subfleet comes first. For types A and B
                     ' the cell starts "B - A - ". Results is reset to the same seed after each
                     ' bid.
@@ -80,9 +79,9 @@ Module DBFunctions
                 Next
 
                 row("Aircraft") = Results
-                row("Departure") = Fligth.data.DptAirportId
-                row("Arrival") = Fligth.data.ArrAirportId
-                row("Flight Time") = Fligth.data.FlightTime
+                row("Departure") = Flight.data.DptAirportId
+                row("Arrival") = Flight.data.ArrAirportId
+                row("Flight Time") = Flight.data.FlightTime
                 BidsFlightsDataTable.Rows.Add(row)
 
                 Results = ""
@@ -151,7 +150,7 @@ Module DBFunctions
 
         'Create the datable
 
-        Dim Flight As New DataTable("scedules")
+        Dim Flight As New DataTable("schedules")
 
         Dim FlightNumberColumn As New DataColumn("Flight No")
         Dim FlightIdColumn As New DataColumn("FlightID")
@@ -161,7 +160,7 @@ Module DBFunctions
         Dim AircraftColumn As New DataColumn("Aircraft")
         Dim AircraftRegColumn As New DataColumn("AircraftReg")
         Dim DepartureIcao As New DataColumn("DepartureIcao")
-        Dim ArricalIcao As New DataColumn("ArricalIcao")
+        Dim ArrivalIcao As New DataColumn("ArrivalIcao")
         Dim DepartureTime As New DataColumn("Departure Time")
         Dim ArrivalTime As New DataColumn("Arrival Time")
 
@@ -171,7 +170,7 @@ Module DBFunctions
         Flight.Columns.Add(ArrivalColumn)
         Flight.Columns.Add(FlightTimeColumn)
         Flight.Columns.Add(DepartureIcao)
-        Flight.Columns.Add(ArricalIcao)
+        Flight.Columns.Add(ArrivalIcao)
         Flight.Columns.Add(DepartureTime)
         Flight.Columns.Add(ArrivalTime)
 
@@ -181,7 +180,7 @@ Module DBFunctions
             row("FlightID") = sce.id
             row("Flight No") = sce.FlightNumber
             row("DepartureIcao") = sce.DptAirportId
-            row("ArricalIcao") = sce.ArrAirportId
+            row("ArrivalIcao") = sce.ArrAirportId
             row("Departure Time") = sce.DptTime
             row("Arrival Time") = sce.ArrTime
             Flight.Rows.Add(row)
