@@ -52,7 +52,6 @@ Module Acars
         Dim VsColumn As New DataColumn("vs")
         Dim gsColumn As New DataColumn("gs")
         Dim TransColumn As New DataColumn("transponder")
-        Dim ItemColumn As New DataColumn("item")
 
         Dim row As DataRow
 
@@ -91,31 +90,19 @@ Module Acars
     ''' the path has no report id.
     ''' </summary>
     Public Sub AcarsPositionUpdateSub()
-        Dim utcTime As String
-        utcTime = DateTime.UtcNow.ToString("yyyy-MM-ddTHH\:mm\:ss.fffffffZZZ")
-
         ' Process reads the FSUIPC offsets from the simulator and needs an open connection. When
         ' there is none, the getters are read without a fresh Process.
         If FsuipcData.fsconectionstatus Then FSUIPCConnection.Process()
-        Dim message As Object
-        message = Acars.Serialize_AcarsPositionUpdate(
+        ' SendRequest receives the JSON's UTF-8 bytes, not the text.
+        Dim message As Byte() = Encoding.UTF8.GetBytes(Acars.Serialize_AcarsPositionUpdate(
                                     FsuipcData.getlatitude,
                                     FsuipcData.getlongitude,
                                     FsuipcData.getheading,
                                     FsuipcData.getaltitude,
                                     FsuipcData.getverticalspeed,
-                                    FsuipcData.getGroundSpeed, "")
+                                    FsuipcData.getGroundSpeed, ""))
 
-        Dim textEncoding As Encoding = Encoding.UTF8
-        ' message switches from the JSON string to its UTF-8 bytes. SendRequest receives the
-        ' bytes, not the text.
-        message = textEncoding.GetBytes(message)
-
-
-        Dim SendRequestResults As JsonResults
-
-
-        SendRequestResults = JsonHelper.ToClass(Of JsonResults)(
+        JsonHelper.ToClass(Of JsonResults)(
                     SendRequest(
                                 PublicVariables.VaAddress,
                                 PublicVariables.VaApiKey,
@@ -166,8 +153,6 @@ Module Acars
         Dim LonColumn As New DataColumn("lon")
         Dim EventColumn As New DataColumn("event")
 
-        Dim ItemColumn As New DataColumn("item")
-
         Dim row As DataRow
 
         EventTable.Columns.Add(LatColumn)
@@ -203,8 +188,7 @@ Module Acars
 
         ' Parses whatever text the main form's flight time box shows, so the box must hold a value
         ' ConvertTimeToMinutes accepts.
-        Dim tiempo As Object = UiFunctions.ConvertTimeToMinutes(FrmMain.TxtMainFligtTime.Text)
-        x.flight_time = tiempo ' minutes
+        x.flight_time = UiFunctions.ConvertTimeToMinutes(FrmMain.TxtMainFligtTime.Text) ' minutes
 
         x.distance = UiFunctions.Calculatedistance(PublicVariables.startcoordlat, PublicVariables.startcoordlon, FsuipcData.getlatitude, FsuipcData.getlongitude, "N"c)
 
@@ -217,20 +201,10 @@ Module Acars
         Return (json)
     End Function
     Public Sub AcarsEventUpdateSub(lat_ As String, lon_ As String, FSevent_ As String)
-        Dim utcTime As String
-        utcTime = DateTime.UtcNow.ToString("yyyy-MM-ddTHH\:mm\:ss.fffffffZZZ")
-
         If FsuipcData.fsconectionstatus Then FSUIPCConnection.Process()
-        Dim message As Object
-        message = Acars.Serialize_AcarsEventUpdate(lat_, lon_, FSevent_)
-        Dim textEncoding As Encoding = Encoding.UTF8
-        message = textEncoding.GetBytes(message)
+        Dim message As Byte() = Encoding.UTF8.GetBytes(Acars.Serialize_AcarsEventUpdate(lat_, lon_, FSevent_))
 
-
-        Dim SendRequestResults As JsonResults
-
-
-        SendRequestResults = JsonHelper.ToClass(Of JsonResults)(
+        JsonHelper.ToClass(Of JsonResults)(
                     SendRequest(
                                 PublicVariables.VaAddress,
                                 PublicVariables.VaApiKey,
@@ -243,11 +217,7 @@ Module Acars
     ''' PirepID stored here. If the response has no Data, the Id lookup throws.
     ''' </summary>
     Function Prefile()
-        Dim message As Object
-        message = Serialize()
-        Dim textEncoding As Encoding = Encoding.UTF8
-
-        message = textEncoding.GetBytes(message)
+        Dim message As Byte() = Encoding.UTF8.GetBytes(Serialize())
 
 
         Dim SendRequestResults As JsonResults
@@ -259,11 +229,7 @@ Module Acars
     End Function
 
     Function FileReport()
-        Dim message As Object
-        message = SerializeFilePirep()
-        Dim textEncoding As Encoding = Encoding.UTF8
-
-        message = textEncoding.GetBytes(message)
+        Dim message As Byte() = Encoding.UTF8.GetBytes(SerializeFilePirep())
 
 
         Dim SendRequestResults As JsonResults

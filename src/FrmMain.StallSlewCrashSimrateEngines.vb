@@ -103,9 +103,9 @@ Partial Public Class FrmMain
             lblcrash.Visible = True
 
             lblcrash.Text = DateTime.Now.ToString("HH:mm") + " You Crashed "
-            ' Recording ends at the crash: flightstarted goes to "0" and the timers stop before
+            ' Recording ends at the crash: flightstarted goes to False and the timers stop before
             ' the final report entry is written.
-            FsuipcData.flightstarted = "0"
+            FsuipcData.flightstarted = False
             BtnStopFlightRecording.Visible = False
             BtnClearInformation.Visible = True
             TmrAcars.Stop()
@@ -131,7 +131,7 @@ Partial Public Class FrmMain
             Dim data As Byte() = Encoding.UTF8.GetBytes("")
             ' This runs after the report has been closed and the crash event sent, and targets the
             ' PIREP given by PublicVariables.PirepID in the path.
-            Dim send = Functions.SendRequest(PublicVariables.VaAddress, PublicVariables.VaApiKey, "pireps/" & PublicVariables.PirepID & "/file", data)
+            Functions.SendRequest(PublicVariables.VaAddress, PublicVariables.VaApiKey, "pireps/" & PublicVariables.PirepID & "/file", data)
         End If
     End Sub
     ''' <summary>

@@ -29,7 +29,6 @@ Module Functions
             Dim DataRead As String = reader.ReadToEnd()
             ' Closing hands the connection back; Mono keeps it, and at two per server the third request times out.
             reader.Close()
-            Dim XmlDoc As New XmlDocument
 
             Return DataRead
         Else

@@ -47,14 +47,13 @@ Module UiFunctions
     End Function
 
     Public Sub DeleteVa(Name)
-        Dim illdelete = Name
-        Dim illdeleteinstaller = XDocument.Load(path & "AirlineData\AirlineData.xml")
+        Dim airlines = XDocument.Load(path & "AirlineData\AirlineData.xml")
         ' Option Compare Text makes this match case-insensitive, and every airline whose first
         ' VaName matches is removed, not just the first.
-        illdeleteinstaller.Elements("Airlines").Elements("Airline").
-            Where(Function(m) m.Elements("VaName").Value = illdelete).Remove()
+        airlines.Elements("Airlines").Elements("Airline").
+            Where(Function(m) m.Elements("VaName").Value = Name).Remove()
 
-        illdeleteinstaller.Save(path & "AirlineData\AirlineData.xml")
+        airlines.Save(path & "AirlineData\AirlineData.xml")
         FrmManageVa.DataGridAllVas.DataSource = DBFunctions.ViewVas()
 
         CreateVaDropDown(FrmMain.SelectVAToolStripMenuItem)
@@ -120,7 +119,6 @@ EarlyExit:
 
 ' Any arithmetic error makes the result 0.
 ErrorHandler:
-        Dim ErrNum As Integer : ErrNum = Err.Number
         RoundIt = 0
         Resume EarlyExit
     End Function
@@ -187,8 +185,7 @@ ErrorHandler:
         FrmMain.CombSubFleet.Enabled = False
         FrmMain.CombAircraft.Enabled = False
         FrmMain.BtnStartFlight.Visible = False
-        ' CBool("1") is True.
-        FsuipcData.flightstarted = CBool("1")
+        FsuipcData.flightstarted = True
         FrmMain.RichDepMetar.Text = DBFunctions.downloadmetar(FsuipcData.IcaoDep)
         FrmMain.RichArrMetar.Text = DBFunctions.downloadmetar(FsuipcData.IcaoArr)
         FrmMain.TxtMainSchDepTime.Text = PublicVariables.FlightInfo.data.DptTime
