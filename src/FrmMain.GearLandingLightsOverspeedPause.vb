@@ -173,7 +173,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub chkoverspeed_CheckStateChanged(sender As Object, e As EventArgs) Handles ChkFlightDataOverSpeed.CheckStateChanged
+    Private Sub ChkFlightDataOverSpeed_CheckStateChanged(sender As Object, e As EventArgs) Handles ChkFlightDataOverSpeed.CheckStateChanged
         If ChkFlightDataOverSpeed.CheckState = CheckState.Checked Then
             ' Setting Checked to the value it already has does not raise CheckStateChanged again,
             ' so this does not re-enter the handler.
@@ -205,7 +205,7 @@ Partial Public Class FrmMain
     ''' Every pause and every unpause is logged. The pause entry has a trailing space in the file
     ''' but not in FlightLog.
     ''' </summary>
-    Private Sub chkpause_CheckStateChanged(sender As Object, e As EventArgs) Handles ChkFlightDataFsPaused.CheckStateChanged
+    Private Sub ChkFlightDataFsPaused_CheckStateChanged(sender As Object, e As EventArgs) Handles ChkFlightDataFsPaused.CheckStateChanged
         If ChkFlightDataFsPaused.CheckState = CheckState.Checked Then
             ChkFlightDataFsPaused.Checked = True
             Dim Pausedata = (DateTime.Now.ToString("HH:mm") + " Paused " & vbNewLine)

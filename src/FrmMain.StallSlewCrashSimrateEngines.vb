@@ -15,7 +15,7 @@ Partial Public Class FrmMain
     ''' "*"-terminated entry in FlightLog for the report, and an ACARS event with the current
     ''' latitude and longitude.
     ''' </summary>
-    Private Sub chkstall_CheckedChanged(sender As Object, e As EventArgs) Handles ChkFlightDataStall.CheckStateChanged
+    Private Sub ChkFlightDataStall_CheckStateChanged(sender As Object, e As EventArgs) Handles ChkFlightDataStall.CheckStateChanged
         If ChkFlightDataStall.CheckState = CheckState.Checked Then
             ' The box is already Checked here, so setting Checked again raises no new
             ' CheckStateChanged and does not re-enter this handler.
@@ -59,7 +59,7 @@ Partial Public Class FrmMain
     ''' This follows the same pattern as the stall handler. Both slew lines are written with the
     ''' same variable names, but the text differs: Detected on Checked, Stopped on Unchecked.
     ''' </summary>
-    Private Sub chkslew_CheckedChanged(sender As Object, e As EventArgs) Handles ChkFlightDataSlew.CheckStateChanged
+    Private Sub ChkFlightDataSlew_CheckStateChanged(sender As Object, e As EventArgs) Handles ChkFlightDataSlew.CheckStateChanged
 
         If ChkFlightDataSlew.CheckState = CheckState.Checked Then
             ChkFlightDataSlew.Checked = True
@@ -94,7 +94,7 @@ Partial Public Class FrmMain
     ''' The crash report differs from the other events: it writes nothing to the local log file and
     ''' shows its text in lblcrash instead.
     ''' </summary>
-    Private Sub Chkcrash_CheckedChanged(sender As Object, e As EventArgs) Handles ChkFlightDataCrash.CheckStateChanged
+    Private Sub ChkFlightDataCrash_CheckStateChanged(sender As Object, e As EventArgs) Handles ChkFlightDataCrash.CheckStateChanged
         ' Only the change to Checked is handled; clearing the crash box afterwards logs nothing
         ' and restarts nothing.
         If ChkFlightDataCrash.CheckState = CheckState.Checked Then

@@ -24,10 +24,10 @@ Public Class FrmManageVa
     ''' </summary>
     Private Sub DataGridAllVas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridAllVas.CellClick
         If DataGridAllVas.CurrentCell Is Nothing Then Exit Sub
-        Dim tmp As Integer = DataGridAllVas.CurrentCell.RowIndex
-        VaName = DataGridAllVas.Rows(tmp).Cells(0).Value.ToString
-        VaAddress = DataGridAllVas.Rows(tmp).Cells(1).Value.ToString
-        VaApiKey = DataGridAllVas.Rows(tmp).Cells(2).Value.ToString
+        Dim rowIndex As Integer = DataGridAllVas.CurrentCell.RowIndex
+        VaName = DataGridAllVas.Rows(rowIndex).Cells(0).Value.ToString
+        VaAddress = DataGridAllVas.Rows(rowIndex).Cells(1).Value.ToString
+        VaApiKey = DataGridAllVas.Rows(rowIndex).Cells(2).Value.ToString
     End Sub
 
     Private Sub BtnEdit_Click(sender As Object, e As EventArgs) Handles BtnEdit.Click
