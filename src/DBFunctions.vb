@@ -109,13 +109,11 @@ Module DBFunctions
             Dim docroot As XmlElement = Nothing
             Dim docRows As XmlNodeList = Nothing
             Dim row As XmlNode = Nothing
-            Dim docAction As String = ""
             ' path is concatenated directly, so it must already end with a directory separator.
             doc.Load(UiFunctions.path & "AirlineData\AirlineData.xml")
             docroot = doc.DocumentElement
             ' "//" matches Airline elements under an Airlines element at any depth.
             docRows = docroot.SelectNodes("//Airlines/Airline")
-            Dim result = ""
 
             Dim data As New DataTable("Airlines")
             Dim VaNameColumn As New DataColumn("VaName")
@@ -157,8 +155,6 @@ Module DBFunctions
         Dim DepartureColumn As New DataColumn("Departure")
         Dim ArrivalColumn As New DataColumn("Arrival")
         Dim FlightTimeColumn As New DataColumn("Flight Time")
-        Dim AircraftColumn As New DataColumn("Aircraft")
-        Dim AircraftRegColumn As New DataColumn("AircraftReg")
         Dim DepartureIcao As New DataColumn("DepartureIcao")
         Dim ArrivalIcao As New DataColumn("ArrivalIcao")
         Dim DepartureTime As New DataColumn("Departure Time")

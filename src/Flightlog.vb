@@ -63,72 +63,72 @@ Module Flightlog
 
                         If reader.Name = "PilotID" Then
                             ' ReadInnerXml returns child markup as well as text.
-                            xmlpilotid = reader.ReadInnerXml.ToString()
+                            xmlpilotid = reader.ReadInnerXml()
                         End If
 
                         If reader.Name = "Flightnumber" Then
-                            xmlflightnumber = reader.ReadInnerXml.ToString()
+                            xmlflightnumber = reader.ReadInnerXml()
                         End If
 
                         If reader.Name = "Departure" Then
-                            xmldeparture = reader.ReadInnerXml.ToString()
+                            xmldeparture = reader.ReadInnerXml()
                         End If
 
                         If reader.Name = "Destination" Then
-                            xmldestination = reader.ReadInnerXml.ToString()
+                            xmldestination = reader.ReadInnerXml()
                         End If
 
                         If reader.Name = "AircraftRegistration" Then
-                            xmlAircraftid = reader.ReadInnerXml.ToString()
+                            xmlAircraftid = reader.ReadInnerXml()
                         End If
 
                         If reader.Name = "Route" Then
-                            xmlroute = reader.ReadInnerXml.ToString()
+                            xmlroute = reader.ReadInnerXml()
                         End If
 
                         If reader.Name = "Flighttime" Then
-                            xmlflighttime = reader.ReadInnerXml.ToString()
+                            xmlflighttime = reader.ReadInnerXml()
                         End If
 
                         If reader.Name = "FuelUsed" Then
-                            xmlfuelused = reader.ReadInnerXml.ToString()
+                            xmlfuelused = reader.ReadInnerXml()
                         End If
 
                         If reader.Name = "Passengers" Then
-                            xmlpap = reader.ReadInnerXml.ToString()
+                            xmlpap = reader.ReadInnerXml()
                         End If
                         If reader.Name = "Landingrate" Then
-                            xmlLandingRate = reader.ReadInnerXml.ToString()
+                            xmlLandingRate = reader.ReadInnerXml()
                         End If
                         If reader.Name = "log" Then
-                            xmllog = reader.ReadInnerXml.ToString()
+                            xmllog = reader.ReadInnerXml()
                         End If
 
                         If reader.Name = "DepApp" Then
-                            xmlDepApp = reader.ReadInnerXml.ToString()
+                            xmlDepApp = reader.ReadInnerXml()
                         End If
                         If reader.Name = "DepLat" Then
-                            xmlDepLat = reader.ReadInnerXml.ToString()
+                            xmlDepLat = reader.ReadInnerXml()
                         End If
                         If reader.Name = "DepLng" Then
-                            xmlDepLng = reader.ReadInnerXml.ToString()
+                            xmlDepLng = reader.ReadInnerXml()
                         End If
                         If reader.Name = "ArrApp" Then
-                            xmlArrApp = reader.ReadInnerXml.ToString()
+                            xmlArrApp = reader.ReadInnerXml()
                         End If
                         If reader.Name = "ArrLat" Then
-                            xmlArrLat = reader.ReadInnerXml.ToString()
+                            xmlArrLat = reader.ReadInnerXml()
                         End If
                         If reader.Name = "ArrLng" Then
-                            xmlArrLng = reader.ReadInnerXml.ToString()
+                            xmlArrLng = reader.ReadInnerXml()
                         End If
 
 
                         If reader.Name = "AircraftUsed" Then
-                            xmlAircraftUsed = reader.ReadInnerXml.ToString()
+                            xmlAircraftUsed = reader.ReadInnerXml()
                         End If
                         If reader.Name = "AcarsCoords" Then
-                            xmlAcarsCoords = reader.ReadInnerXml.ToString()
+                            xmlAcarsCoords = reader.ReadInnerXml()
                         End If
 
                 End Select
