@@ -110,7 +110,7 @@ Module Acars
 
     End Sub
 
-    Public Function Serialize()
+    Public Function SerializePrefile()
         Dim x As New _Prefile
         ' Assigning a value above 32767 to a Short field throws OverflowException here, before
         ' anything is sent.
@@ -217,7 +217,7 @@ Module Acars
     ''' PirepID stored here. If the response has no Data, the Id lookup throws.
     ''' </summary>
     Function Prefile()
-        Dim message As Byte() = Encoding.UTF8.GetBytes(Serialize())
+        Dim message As Byte() = Encoding.UTF8.GetBytes(SerializePrefile())
 
 
         Dim SendRequestResults As JsonResults

@@ -1,13 +1,13 @@
 Imports System.Net, System.IO, System.Xml, System.Text, System.Security.Cryptography
 Module Functions
     ''' <summary>
-    ''' The URL is ServerAddress &amp; "/api/" &amp; FunctionName &amp; calls with no separator
-    ''' before calls. For example, "pireps" and "?page=2" give "&lt;server&gt;/api/pireps?page=2".
+    ''' The URL is ServerAddress &amp; "/api/" &amp; FunctionName &amp; Query with no separator
+    ''' before Query. For example, "pireps" and "?page=2" give "&lt;server&gt;/api/pireps?page=2".
     ''' </summary>
-    Public Function GetPageAsStringByFunction(ServerAddress, ApiKey, FunctionName, calls) As String
+    Public Function GetPageAsStringByFunction(ServerAddress, ApiKey, FunctionName, Query) As String
         'this is the basic function to process API requests. Handles server connection and actual processing
         'handles server connection
-        Dim req As HttpWebRequest = WebRequest.Create((ServerAddress & "/api/" & FunctionName & calls))
+        Dim req As HttpWebRequest = WebRequest.Create((ServerAddress & "/api/" & FunctionName & Query))
         req.UseDefaultCredentials = False
         req.Accept = "*/*"
         req.UserAgent = "Mozilla/5.0 (compatible; MSIE 9.0; Windows NT 6.1; Trident/5.0)"
