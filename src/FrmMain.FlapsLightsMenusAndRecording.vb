@@ -358,8 +358,7 @@ Partial Public Class FrmMain
         chklandinglightonafl100.CheckState = StateOf(altitude > 10000)
         chklandinglightoffbellowfl100.CheckState = StateOf(altitude < 10000)
         TxtAlt.Text = altitude
-        Dim elapsed = FsuipcData.stopwatch.Elapsed
-        TxtMainFligtTime.Text = Math.Floor(elapsed.TotalHours) & ":" & elapsed.Minutes.ToString("00")
+        TxtMainFligtTime.Text = FlightTimeText()
         If TxtMainFuelStart.Text = "" Then TxtMainFuelStart.Text = FsuipcData.fuel.Value
         FsuipcData.fuelconsumedlbs = TxtMainFuelStart.Text - FsuipcData.fuel.Value
         FsuipcData.fuelconsumed = Math.Round(FsuipcData.fuelconsumedlbs * 0.45359237)
@@ -377,6 +376,12 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Shared Function StateOf(isOn As Boolean) As CheckState
         Return If(isOn, CheckState.Checked, CheckState.Unchecked)
+    End Function
+
+    ''' <summary>The time flown since startflight, as H:mm.</summary>
+    Private Shared Function FlightTimeText() As String
+        Dim elapsed = FsuipcData.stopwatch.Elapsed
+        Return Math.Floor(elapsed.TotalHours) & ":" & elapsed.Minutes.ToString("00")
     End Function
 
     ''' <summary>

@@ -114,7 +114,7 @@ Partial Public Class FrmMain
             FsuipcData.endtime = DateTime.Now
             ' The label must be set before the closing entry is built, because that entry reads
             ' its flight time back from this label's text.
-            TxtMainFligtTime.Text = Math.Floor(FsuipcData.stopwatch.Elapsed.TotalHours) & ":" & FsuipcData.stopwatch.Elapsed.Minutes.ToString("00")
+            TxtMainFligtTime.Text = FlightTimeText()
 
             ' This entry closes the log element and the whole report, adding fuel used, the flight
             ' time and the landing rate. Anything appended to FlightLog after it falls outside the
