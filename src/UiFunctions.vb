@@ -77,7 +77,7 @@ Module UiFunctions
                 Dim newToolStripMenuItem As New ToolStripMenuItem(strpath)
                 ' Name, website and API key are packed tab-separated for VaItem_Click to split; a
                 ' tab inside any value would shift the fields.
-                newToolStripMenuItem.Tag = ndlist(x).ChildNodes.Item(0).InnerText.Trim & vbTab & ndlist(x).ChildNodes.Item(1).InnerText.Trim & vbTab & ndlist(x).ChildNodes.Item(2).InnerText.Trim
+                newToolStripMenuItem.Tag = strpath & vbTab & ndlist(x).ChildNodes.Item(1).InnerText.Trim & vbTab & ndlist(x).ChildNodes.Item(2).InnerText.Trim
                 ToolStripName.DropDownItems.Add(newToolStripMenuItem)
                 AddHandler newToolStripMenuItem.Click, AddressOf VaItem_Click
             Next x
